@@ -1,0 +1,60 @@
+Partial Class QL_ban_hang
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mm_ql_hang As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_tao_hang_moi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_them_nhom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_ban_hang As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_creat_bill As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_thoat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_ql_kh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_creat_kh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents grv_menu_nhom_kho As System.Windows.Forms.DataGridView
+    Friend WithEvents grv_bill As System.Windows.Forms.DataGridView
+    Friend WithEvents grv_menu_kho As System.Windows.Forms.DataGridView
+    Friend WithEvents lbl_ms_nhom As System.Windows.Forms.Label
+    Friend WithEvents ti_load_nhom As System.Windows.Forms.Timer
+    Friend WithEvents ti_load_hang As System.Windows.Forms.Timer
+    Friend WithEvents ti_load_bill As System.Windows.Forms.Timer
+    Friend WithEvents mm_qltk As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_info_account As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_taikhoan_phanquyen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_ms_kh As System.Windows.Forms.Label
+    Friend WithEvents mm_phieu_in As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_bnbh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_psc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_pt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_pc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_ms_bill As System.Windows.Forms.Label
+    Friend WithEvents mm_caidat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_thong_tin_cong_ty As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_alert_sl_hang As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ti_alert_hang As System.Windows.Forms.Timer
+    Friend WithEvents mm_tim_bill As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_query_bill As System.Windows.Forms.Label
+    Friend WithEvents mm_vip As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_print As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents gr_thuchi As System.Windows.Forms.DataGridView
+    Friend WithEvents lbl_ms_thuchi As System.Windows.Forms.Label
+    Friend WithEvents lbl_query_thuchi As System.Windows.Forms.Label
+    Friend WithEvents ti_load_thuchi As System.Windows.Forms.Timer
+    Friend WithEvents mm_search_thuchi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_name_nhom As System.Windows.Forms.Label
+    Friend WithEvents mm_trogiup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_infoversion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_manufacture As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_limit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_hdsd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents bt_tong_tien As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents tx_tien_gio As System.Windows.Forms.TextBox
+
+End Class

@@ -1,0 +1,64 @@
+Partial Class QL_ban_hang
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents bt_xuat_phieu_in As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents tx_tong_tien As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents tx_tien_thuc_don As System.Windows.Forms.TextBox
+    Friend WithEvents tx_tien_giam As System.Windows.Forms.TextBox
+    Friend WithEvents tx_phu_thu As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_vi_tri_ban_tam2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_vi_tri_ban_tam As System.Windows.Forms.Label
+    Friend WithEvents lbl_vi_tri_ban As System.Windows.Forms.Label
+    Friend WithEvents lbl_ms_ban_chon As System.Windows.Forms.Label
+    Friend WithEvents bt_tach_ban As System.Windows.Forms.Button
+    Friend WithEvents bt_chuyen_ban As System.Windows.Forms.Button
+    Friend WithEvents bt_gop_ban As System.Windows.Forms.Button
+    Friend WithEvents lbl_banchon As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents bt_ketthuc As System.Windows.Forms.Button
+    Friend WithEvents bt_huyban As System.Windows.Forms.Button
+    Friend WithEvents bt_batdau As System.Windows.Forms.Button
+    Friend WithEvents lbl_gioketthuc As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lbl_nguoi_quan_ly As System.Windows.Forms.Label
+    Friend WithEvents lbl_gio_batdau As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents bt_remove_mon_bill As System.Windows.Forms.Button
+    Friend WithEvents bt_giam_sl As System.Windows.Forms.Button
+    Friend WithEvents bt_them_sl As System.Windows.Forms.Button
+    Friend WithEvents lbl_row_bill As System.Windows.Forms.Label
+    Friend WithEvents lbl_ms_mon_bill As System.Windows.Forms.Label
+    Friend WithEvents tx_sl_them As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mon_change As System.Windows.Forms.Label
+    Friend WithEvents gr_menu_goi As System.Windows.Forms.DataGridView
+    Friend WithEvents grv_dagoi_load As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents grv_menu_nhom As System.Windows.Forms.DataGridView
+    Friend WithEvents grv_menu_nhom_load As System.Windows.Forms.DataGridView
+    Friend WithEvents grv_menu As System.Windows.Forms.DataGridView
+    Friend WithEvents grv_menu_load As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_banchon2 As System.Windows.Forms.Label
+    Friend WithEvents bt_add_mon As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_ms_dong_menu_chon As System.Windows.Forms.Label
+    Friend WithEvents lbl_ms_mon_chon As System.Windows.Forms.Label
+    Friend WithEvents mm_re_open As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ti_load_bill_ban As System.Windows.Forms.Timer
+    Friend WithEvents ti_bat_sang As System.Windows.Forms.Timer
+    Friend WithEvents ti_tat_sang As System.Windows.Forms.Timer
+    Friend WithEvents ti_load_onlybill As System.Windows.Forms.Timer
+    Friend WithEvents bt_dat_sl As System.Windows.Forms.Button
+    Friend WithEvents lbl_ms_mon_chon_ban As System.Windows.Forms.Label
+    Friend WithEvents lbl_pr_machine As System.Windows.Forms.Label
+    Friend WithEvents lbl_pr_paper As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,66 @@
+Partial Class QL_ban_hang
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl_mon_chon_add As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_nhom_kho As System.Windows.Forms.Label
+    Friend WithEvents lbl_ms_nhom_kho As System.Windows.Forms.Label
+    Friend WithEvents lbl_query_bill_search As System.Windows.Forms.Label
+    Friend WithEvents ti_load_bill_search As System.Windows.Forms.Timer
+    Friend WithEvents lbl_query_thuchi_search As System.Windows.Forms.Label
+    Friend WithEvents ti_load_thuchi_search As System.Windows.Forms.Timer
+    Friend WithEvents mm_khuyenmai As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_nhom_nl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_nl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Friend WithEvents gr_nl As System.Windows.Forms.DataGridView
+    Friend WithEvents gr_nl_nhom As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lbl_ms_nl_nhom As System.Windows.Forms.Label
+    Friend WithEvents lbl_nl_name_nhom As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewTextBoxColumn24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn25 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn26 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn27 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn29 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn30 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn31 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn32 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column18 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ti_load_nl_nhom As System.Windows.Forms.Timer
+    Friend WithEvents mm_nhapkho_nl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents gr_nhapkho As System.Windows.Forms.DataGridView
+    Friend WithEvents lbl_query_nhapkho As System.Windows.Forms.Label
+    Friend WithEvents mm_loc_nhapkho As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ti_load_nhapkho As System.Windows.Forms.Timer
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column25 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column26 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column27 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column28 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column29 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lbl_ms_nhapkho As System.Windows.Forms.Label
+    Friend WithEvents mm_dongia As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mm_khaibaophong As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ti_load_kindphong As System.Windows.Forms.Timer
+    Friend WithEvents gr_phong As System.Windows.Forms.DataGridView
+    Friend WithEvents gr_kindphong As System.Windows.Forms.DataGridView
+    Friend WithEvents gr_ds_khach As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn33 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn35 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents mm_ql_datphong As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ti_nhanphong As System.Windows.Forms.Timer
+    Friend WithEvents lbl_ms_cus_nhanphong As System.Windows.Forms.Label
+    Friend WithEvents lbl_cus_tratruoc As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents tx_tra_truoc As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+
+End Class

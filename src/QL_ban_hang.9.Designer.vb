@@ -1,0 +1,70 @@
+Partial Class QL_ban_hang
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tx_kh_dua As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents tx_thoi_lai As System.Windows.Forms.TextBox
+    Friend WithEvents DataGridViewTextBoxColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column21 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cb_langue As System.Windows.Forms.ComboBox
+    Friend WithEvents DataGridViewTextBoxColumn28 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn34 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn39 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn40 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents mm_search_sp_dv_da_ban As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tab_sp_dv_da_ban As System.Windows.Forms.TabPage
+    Friend WithEvents lbl_query_mon_delete As System.Windows.Forms.Label
+    Friend WithEvents lbl_query_bill_for_mon_search As System.Windows.Forms.Label
+    Friend WithEvents lbl_query_mon_search As System.Windows.Forms.Label
+    Friend WithEvents gr_search_mon As System.Windows.Forms.DataGridView
+    Friend WithEvents ti_load_mon_search As System.Windows.Forms.Timer
+    Friend WithEvents mm_savehistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn36 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn37 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn38 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column38 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column39 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column40 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TabPage10 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    '-------------------------------------ma ban
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents bt_ban_01 As System.Windows.Forms.Button
+    Friend WithEvents lbl_name_ban_06 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_07 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_05 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_08 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_04 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_03 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_02 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_01 As System.Windows.Forms.Label
+    Friend WithEvents bt_ban_08 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_07 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_06 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_05 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_04 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_03 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_02 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_09 As System.Windows.Forms.Button
+    Friend WithEvents lbl_name_ban_09 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_10 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_11 As System.Windows.Forms.Label
+    Friend WithEvents lbl_name_ban_12 As System.Windows.Forms.Label
+    Friend WithEvents bt_ban_11 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_10 As System.Windows.Forms.Button
+    Friend WithEvents bt_ban_12 As System.Windows.Forms.Button
+
+End Class
