@@ -36,8 +36,7 @@ Partial Public Class QL_ban_hang
     Dim bolen_check_add_mon As Boolean = False
     Dim gt_km As Integer = 0
     Dim number_check_limit_used As Integer = 0
-    Private Property print_now_k80 As New PrintDocument
-    Private Property print_now_k57 As New PrintDocument
+    Dim SoDong As Integer
 
     Public Sub New()
         InitializeComponent()

@@ -2,9 +2,8 @@ Imports System.Drawing.Printing
 Partial Public Class QL_ban_hang
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents print_now_k80 As PrintDocument
-    Private WithEvents print_now_k57 As PrintDocument
-    Private Const CP_NOCLOSE_BUTTON As Integer = 512
+    Private WithEvents print_now_k80 As New PrintDocument
+    Private WithEvents print_now_k57 As New PrintDocument
 
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get

@@ -79,12 +79,12 @@ Public Class pr_phieu_chi
     End Sub
     Private Sub creat_pdf()
         adress1 = My.Application.Info.DirectoryPath & "\" & lbl_thang.Text & "_" & lbl_nam.Text
-        Dim di1 As New IO.DirectoryInfo(adress1)
+        Dim di1 As New System.IO.DirectoryInfo(adress1)
         If di1.Exists = False Then
             di1.Create()
         End If
         adress1 = adress1 & "\Phiếu chi"
-        Dim di2 As New IO.DirectoryInfo(adress1)
+        Dim di2 As New System.IO.DirectoryInfo(adress1)
         If di2.Exists = False Then
             di2.Create()
         End If
@@ -93,7 +93,9 @@ Public Class pr_phieu_chi
         Dim page1 As PdfPage = doc.AddPage
         Dim xg1 As XGraphics = XGraphics.FromPdfPage(page1)
         CaptureScreen()
-        xg1.DrawImage(memoryImage, 0, 0)
+        Dim png As New System.IO.MemoryStream
+        memoryImage.Save(png, Imaging.ImageFormat.Png)
+        xg1.DrawImage(XImage.FromStream(png), 0, 0)
         doc.Save(adress1 & "\" & filename)
 
     End Sub

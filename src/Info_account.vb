@@ -1,0 +1,3 @@
+Public Class Info_account
+    Inherits Form
+End Class

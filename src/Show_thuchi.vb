@@ -1,0 +1,3 @@
+Public Class Show_thuchi
+    Inherits Form
+End Class

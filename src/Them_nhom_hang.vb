@@ -1,0 +1,3 @@
+Public Class Them_nhom_hang
+    Inherits Form
+End Class

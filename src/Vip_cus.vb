@@ -1,0 +1,3 @@
+Public Class Vip_cus
+    Inherits Form
+End Class

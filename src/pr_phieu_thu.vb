@@ -1,0 +1,3 @@
+Public Class pr_phieu_thu
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class pr_sua_chua
+    Inherits Form
+End Class
