@@ -1,0 +1,111 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program on a thread of its own as its start does (My.Application.Run opens the
+''' startup form), runs test steps on that thread, where the program's default form instances
+''' live, and answers the message boxes that it shows, keeping their title and text.
+''' </summary>
+Friend NotInheritable Class ProgramUnderTest
+    Implements IDisposable
+
+    Private ReadOnly ui As Thread
+    Private marshal As Control
+    Private ReadOnly ready As New ManualResetEventSlim
+    Private ReadOnly answers As New Queue(Of DialogResult)
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly answered As New HashSet(Of Form)
+
+    Public Sub New()
+        ui = New Thread(AddressOf Main) With {.IsBackground = True}
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.Start()
+        ready.Wait(TimeSpan.FromSeconds(30))
+        WaitUntil(Function() Global.Phan_mem_ban_ao_quan.My.MyProject.Forms.Form1.Visible)
+    End Sub
+
+    Private Sub Main()
+        marshal = New Control()
+        marshal.CreateControl()
+        Dim answerer As New Windows.Forms.Timer With {.Interval = 40}
+        AddHandler answerer.Tick, AddressOf AnswerMessageBoxes
+        answerer.Start()
+        ready.Set()
+        Global.Phan_mem_ban_ao_quan.My.MyProject.Application.Run(New String() {})
+    End Sub
+
+    ''' <summary>True while the program's message loop runs.</summary>
+    Public ReadOnly Property Running As Boolean
+        Get
+            Return ui.IsAlive
+        End Get
+    End Property
+
+    ''' <summary>Queues the answers that the next message boxes get; others get their first button.</summary>
+    Public Sub Answer(ParamArray results() As DialogResult)
+        SyncLock answers
+            For Each result As DialogResult In results
+                answers.Enqueue(result)
+            Next
+        End SyncLock
+    End Sub
+
+    Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
+        For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If form.GetType().Name = "MessageBoxForm" AndAlso form.Visible AndAlso form.Modal AndAlso Not answered.Contains(form) Then
+                answered.Add(form)
+                Dim text As String = CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+                Dim buttons() As Button = CType(form.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), Button())
+                SyncLock Messages
+                    Messages.Add(form.Text & ": " & text)
+                End SyncLock
+                Dim choice As DialogResult
+                SyncLock answers
+                    choice = If(answers.Count > 0, answers.Dequeue(), buttons.First(Function(b) b IsNot Nothing).DialogResult)
+                End SyncLock
+                buttons.First(Function(b) b IsNot Nothing AndAlso b.DialogResult = choice).PerformClick()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs a step on the program's thread and returns when it has ended.</summary>
+    Public Sub Run(action As Action)
+        [Get](Function()
+                  action()
+                  Return True
+              End Function)
+    End Sub
+
+    Public Function [Get](Of T)(func As Func(Of T)) As T
+        Dim result As IAsyncResult = marshal.BeginInvoke(func)
+        While Not result.AsyncWaitHandle.WaitOne(100)
+            If Not ui.IsAlive Then Throw New InvalidOperationException("the program has ended")
+        End While
+        Return CType(marshal.EndInvoke(result), T)
+    End Function
+
+    ''' <summary>Waits, letting the program's timers run, until the condition holds on its thread.</summary>
+    Public Sub WaitUntil(condition As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(seconds)
+        While Not [Get](condition)
+            If DateTime.Now > deadline Then Throw New TimeoutException("condition not reached")
+            Thread.Sleep(50)
+        End While
+    End Sub
+
+    ''' <summary>The messages shown so far whose title or text holds the given words.</summary>
+    Public Function Shown(words As String) As Boolean
+        SyncLock Messages
+            Return Messages.Any(Function(m) m.Contains(words))
+        End SyncLock
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If ui.IsAlive Then
+            Try
+                marshal.BeginInvoke(New Action(AddressOf Application.ExitThread))
+            Catch ex As InvalidOperationException
+            End Try
+            ui.Join(TimeSpan.FromSeconds(20))
+        End If
+    End Sub
+End Class
