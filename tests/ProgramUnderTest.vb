@@ -20,7 +20,8 @@ Friend NotInheritable Class ProgramUnderTest
         ui.SetApartmentState(ApartmentState.STA)
         ui.Start()
         ready.Wait(TimeSpan.FromSeconds(30))
-        WaitUntil(Function() Global.Phan_mem_ban_ao_quan.My.MyProject.Forms.Form1.Visible)
+        WaitUntil(Function() Forms.Form1.Visible)
+        If Database.ConnectionString Is Nothing Then Database.ConnectionString = [Get](Function() Forms.Form1.tx_sql.Text)
     End Sub
 
     Private Sub Main()

@@ -1,15 +1,19 @@
-
+<Collection("0 fresh database")>
 Public Class StartTests
     <Fact>
-    Public Sub StartupFormOpensAndItsLoadRunsToTheEnd()
+    Public Sub OnAFreshDatabaseTheLoginWindowOpensTallWithRegistrationAndTheUpdateCheckRunsSilently()
         Using program As New ProgramUnderTest()
+            program.WaitUntil(Function() Forms.Form1.tx_version_new.Text <> "")
             program.Run(Sub()
-                            Dim form1 As Form1 = Global.Phan_mem_ban_ao_quan.My.MyProject.Forms.Form1
+                            Dim form1 As Form1 = Forms.Form1
                             Assert.Same(form1, Application.OpenForms.Cast(Of Form)().Single())
                             Assert.Equal("1.6.0.2", form1.tx_version.Text)
-                            Assert.NotEqual("", form1.tx_sql.Text)
+                            Assert.Equal("1.6.0.2", form1.tx_version_new.Text)
+                            Assert.Equal(368, form1.Height)
+                            Assert.True(form1.bt_dang_ky.Bottom <= form1.ClientSize.Height)
                             Assert.Equal(FormWindowState.Normal, form1.WindowState)
                         End Sub)
+            Assert.Empty(program.Messages)
         End Using
     End Sub
 End Class
