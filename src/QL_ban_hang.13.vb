@@ -7,6 +7,7 @@ Partial Public Class QL_ban_hang
     ''' row by row.
     ''' </summary>
     Private Sub Load_thuchi_search()
+        Dim ti_batdau As Date
         Dim i As Integer
         Dim thu_sl As Double = 0
         Dim thu_gia As Double = 0

@@ -486,7 +486,7 @@ Partial Public Class QL_ban_hang
     End Sub
 
     Private Sub mm_dongia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mm_dongia.Click
-        If Not Kind_phong.Visible Then
+        If Not Kindphong.Visible Then
             Kindphong.Show()
         Else
             Kindphong.WindowState = FormWindowState.Normal

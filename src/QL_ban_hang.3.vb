@@ -178,6 +178,7 @@ Partial Public Class QL_ban_hang
         End Try
     End Sub
     Private Sub Load_nhapkho()
+        Dim ti_batdau As Date
         sqlStr = lbl_query_nhapkho.Text
         sqlCnn = New SqlClient.SqlConnection(sqlconec)
         sqlAdap = New SqlClient.SqlDataAdapter(sqlStr, sqlCnn)

@@ -428,6 +428,7 @@ Partial Public Class QL_ban_hang
         End If
     End Sub
     Private Sub Load_thuchi()
+        Dim ti_batdau As Date
         Dim slthu As Double = 0
         Dim giathu As Double = 0
         Dim tongthu As Double = 0

@@ -145,6 +145,9 @@ Partial Public Class QL_ban_hang
     ''' Each table button sets vitri and the label to the same number before load_ban_chon runs.
     ''' Keep both in step when adding or renumbering tables.
     ''' </summary>
+    Private Sub lbl_vi_tri_ban_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_vi_tri_ban.TextChanged
+        vitri = Val(lbl_vi_tri_ban.Text)
+    End Sub
     Private Sub bt_ban_01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_ban_01.Click
         vitri = 1
         lbl_vi_tri_ban.Text = "1"

@@ -152,7 +152,7 @@ Partial Public Class QL_ban_hang
                     End If
                 Next
                 ' The first grid row drives the picture and the selected-item labels.
-                If grv_menu.RowCount > 1 Then
+                If grv_menu.RowCount > 0 Then
                     ' The image path comes from column images of the first row. A missing file
                     ' clears the picture instead of raising an error.
                     If FileIO.FileSystem.FileExists(grv_menu.Rows(0).Cells(2).Value.ToString()) = True Then

@@ -1,0 +1,67 @@
+''' <summary>Steps that set up a karaoke through the program's own menus, and user actions on its controls.</summary>
+Friend Module Shop
+    ''' <summary>Clicks a control as a user does: refused when it is disabled.</summary>
+    Friend Sub Press(control As Control)
+        Assert.True(control.Enabled, control.Name & " is disabled")
+        control.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Clicks (or double-clicks) a row of a grid: it becomes the current row, then the grid gets the mouse event.</summary>
+    Friend Sub ClickRow(grid As DataGridView, row As Integer, Optional twice As Boolean = False)
+        Dim cell As DataGridViewCell = grid.Rows(row).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        grid.CurrentCell = cell
+        Dim bounds As Rectangle = grid.GetCellDisplayRectangle(cell.ColumnIndex, row, False)
+        Dim args As New MouseEventArgs(MouseButtons.Left, If(twice, 2, 1), bounds.X + bounds.Width \ 2, bounds.Y + bounds.Height \ 2, 0)
+        grid.GetType().GetMethod(If(twice, "OnMouseDoubleClick", "OnMouseClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {args})
+    End Sub
+
+    ''' <summary>
+    ''' Cài đặt > Loại phòng và đơn giá: a room type with five time points (hour, minute) and four
+    ''' prices per hour; then Khai báo phòng: the 60 rooms of the chain, all of that type.
+    ''' </summary>
+    Friend Sub DeclareRooms(program As ProgramUnderTest, points(,) As Integer, prices() As Double)
+        program.Run(Sub()
+                        Forms.QL_ban_hang.mm_dongia.PerformClick()
+                        Dim kinds As Kindphong = Forms.Kindphong
+                        kinds.tx_namelp.Text = "Phòng thường"
+                        Dim hours() As TextBox = {kinds.tx_gio1, kinds.tx_gio2, kinds.tx_gio3, kinds.tx_gio4, kinds.tx_gio5}
+                        Dim minutes() As TextBox = {kinds.tx_phut1, kinds.tx_phut2, kinds.tx_phut3, kinds.tx_phut4, kinds.tx_phut5}
+                        For i As Integer = 0 To 4
+                            hours(i).Text = points(i, 0).ToString()
+                            minutes(i).Text = points(i, 1).ToString()
+                        Next
+                        kinds.tx_gia1.Text = prices(0).ToString()
+                        kinds.tx_gia2.Text = prices(1).ToString()
+                        kinds.tx_gia3.Text = prices(2).ToString()
+                        kinds.tx_gia4.Text = prices(3).ToString()
+                        Press(kinds.bt_create)
+                        kinds.Close()
+                        Forms.QL_ban_hang.mm_khaibaophong.PerformClick()
+                        Dim rooms As Phong = Forms.Phong
+                        rooms.tx_creat_name_default.Text = "Phòng"
+                        Press(rooms.bt_create)
+                        rooms.cb_phong1.SelectedIndex = 0
+                        rooms.cb_phong_so2.SelectedIndex = 59
+                        rooms.cb_kindp2.SelectedIndex = 0
+                        Press(rooms.bt_change2)
+                        rooms.Close()
+                    End Sub)
+        program.WaitUntil(Function() Forms.QL_ban_hang.lbl_name_ban_60.Text = "Phòng 60" AndAlso Forms.QL_ban_hang.gr_phong.RowCount = 60)
+    End Sub
+
+    ''' <summary>QL hàng > Menu SP dịch vụ: a menu item of the group "Tất cả"; the main window's menu reloads when the form closes.</summary>
+    Friend Sub AddItem(program As ProgramUnderTest, name As String, price As Double, quantity As Double, Optional code As String = "")
+        program.Run(Sub()
+                        Forms.QL_ban_hang.mm_tao_hang_moi.PerformClick()
+                        Dim items As Tao_hang_moi = Forms.Tao_hang_moi
+                        items.tx_select.Text = name
+                        items.tx_dvt.Text = "Phần"
+                        items.tx_gia.Text = price.ToString()
+                        items.tx_soluong.Text = quantity.ToString()
+                        items.tx_code.Text = code
+                        Press(items.bt_add)
+                        items.Close()
+                    End Sub)
+        program.WaitUntil(Function() Forms.QL_ban_hang.grv_menu.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells(1).Value) = name))
+    End Sub
+End Module
