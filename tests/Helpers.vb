@@ -69,6 +69,16 @@ Friend Module Database
         End Using
     End Function
 
+    Friend Sub Execute(sql As String, ParamArray values() As Object)
+        Using connection As New SqlClient.SqlConnection(ConnectionString), command As New SqlClient.SqlCommand(sql, connection)
+            For i As Integer = 0 To values.Length - 1
+                command.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            connection.Open()
+            command.ExecuteNonQuery()
+        End Using
+    End Sub
+
     Friend Function Scalar(sql As String, ParamArray values() As Object) As Object
         Dim table As DataTable = Rows(sql, values)
         Return If(table.Rows.Count = 0, Nothing, table.Rows(0)(0))

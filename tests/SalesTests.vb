@@ -183,4 +183,290 @@ Public Class SalesTests
             Assert.Equal(25000, CDbl(Scalar("select dongia from bill_detail1 where mon=@p0 and ms_ban=@p1", "Bia Sài Gòn", Bill(program)("ms"))))
         End Using
     End Sub
+
+    ''' <summary>Moves the start of the room's open bill back, as if the session had run that long, and selects the room again.</summary>
+    Private Shared Sub RunFor(program As ProgramUnderTest, room As Button, minutes As Integer, Optional start As DateTime = Nothing)
+        If start = Nothing Then start = DateTime.Now.AddMinutes(-minutes)
+        Execute("update bill1 set batdau=@p0 where ms=@p1", start, Bill(program)("ms"))
+        program.Run(Sub() Press(room))
+    End Sub
+
+    <Fact>
+    Public Sub TheHourChargeFollowsTheTimeBandsOfTheRoomType()
+        ' A session of two and a half hours: its first hour in band 1, its second in band 2, the
+        ' last half hour in band 3.
+        Dim start As DateTime = DateTime.Now.AddMinutes(-150)
+        start = start.AddSeconds(-start.Second)
+        Dim points(4, 1) As Integer
+        Dim marks() As DateTime = {start.AddMinutes(-start.Minute), start.AddMinutes(60), start.AddMinutes(120), start.AddMinutes(600), start.AddMinutes(660)}
+        For i As Integer = 0 To 4
+            points(i, 0) = marks(i).Hour
+            points(i, 1) = marks(i).Minute
+        Next
+        Using program As ProgramUnderTest = LoggedIn()
+            DeclareRooms(program, points, {60000, 80000, 100000, 120000})
+            Dim room As Button = Forms_(program, "bt_ban_09")
+            program.Run(Sub()
+                            Press(room)
+                            Press(Forms.QL_ban_hang.bt_batdau)
+                        End Sub)
+            RunFor(program, room, 150, start)
+            program.Run(Sub() Press(Forms.QL_ban_hang.bt_ketthuc))
+            Dim row As DataRow = Bill(program)
+            Assert.Equal(0, row("trangthai"))
+            Assert.Equal(190000.0, row("tien_gio"))
+            Assert.Equal(190000.0, row("tongtien"))
+            program.Run(Sub() Assert.Equal(16, Forms.QL_ban_hang.bt_ban_09.BackgroundImage.Width))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APromotionTakesItsPercentOffTheHourChargeAndAPrepaymentAndTheAmountGivenGiveTheChange()
+        Using program As ProgramUnderTest = Opened()
+            program.Run(Sub()
+                            Forms.QL_ban_hang.mm_khuyenmai.PerformClick()
+                            Dim promotion As Khuyenmai = Forms.Khuyenmai
+                            promotion.tx_giam.Text = "10"
+                            promotion.pi_1.Value = DateTime.Today.AddDays(-1)
+                            promotion.pi_2.Value = DateTime.Today.AddDays(1)
+                            Press(promotion.bt_tao)
+                            promotion.Close()
+                        End Sub)
+            Assert.True(program.Shown("Tạo khuyến mãi thành công"))
+            program.WaitUntil(Function() Not Forms.QL_ban_hang.ti_km.Enabled)
+            Dim room As Button = Forms_(program, "bt_ban_10")
+            StartSession(program, room, "Trái cây")
+            ' One hour, all in band 1 or all in one band: the charge is one hour's price of that band.
+            RunFor(program, room, 60)
+            program.Run(Sub()
+                            Dim main As QL_ban_hang = Forms.QL_ban_hang
+                            Dim hour As Double = CDbl(main.tx_tien_gio.Text)
+                            Assert.Contains(hour, DayPrices)
+                            Assert.Equal((hour * 0.1).ToString("#,#"), main.tx_tien_giam.Text)
+                            main.tx_tra_truoc.Text = "50000"
+                            Press(main.bt_ketthuc)
+                            Dim due As Double = 150000 + hour * 0.9 - 50000
+                            Assert.Equal(due.ToString("#,#"), main.tx_tong_tien.Text)
+                            main.tx_kh_dua.Text = "500"
+                            Assert.Equal((500000 - due).ToString("#,#"), main.tx_thoi_lai.Text)
+                        End Sub)
+            Dim row As DataRow = Bill(program)
+            Assert.Equal(50000.0, row("tien_tratruoc"))
+            Assert.Equal(CDbl(row("tien_gio")) * 0.1, row("tien_giamgia"))
+            Assert.Equal(150000 + CDbl(row("tien_gio")) * 0.9, row("tongtien"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheBanknoteButtonsGiveTheChangeAndInBillClosesTheRoom()
+        Using program As ProgramUnderTest = Opened()
+            Dim room As Button = Forms_(program, "bt_ban_11")
+            StartSession(program, room, "Trái cây", "Bia Sài Gòn")
+            program.Run(Sub()
+                            Dim main As QL_ban_hang = Forms.QL_ban_hang
+                            Press(main.tx_kh_dua)
+                            Dim money As Input_money = Forms.Input_money
+                            Press(money.bt_1tram)
+                            Press(money.bt_1tram)
+                            Assert.Equal("30,000", money.tx_thoi_lai.Text)
+                            Press(money.bt_ok)
+                            Assert.Equal("200", main.tx_kh_dua.Text)
+                            Assert.Equal("30,000", main.tx_thoi_lai.Text)
+                            Assert.True(main.bt_batdau.Enabled)
+                        End Sub)
+            Dim row As DataRow = Bill(program)
+            Assert.Equal(0, row("trangthai"))
+            Assert.Equal(170000.0, row("tongtien"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheProvisionalBillIsSavedAndPrintedAndContinuingReopensTheSession()
+        Using program As ProgramUnderTest = Opened()
+            StartSession(program, Forms_(program, "bt_ban_12"), "Bia Sài Gòn")
+            program.Run(Sub()
+                            Press(Forms.QL_ban_hang.bt_tong_tien)
+                            Assert.True(Forms.QL_ban_hang.bt_hattiep.Visible)
+                        End Sub)
+            Assert.Equal(1, Bill(program)("tamtinh"))
+            Assert.Equal(1, Bill(program)("trangthai"))
+            Assert.Equal(20000.0, Bill(program)("tongtien"))
+            program.Run(Sub()
+                            Press(Forms.QL_ban_hang.bt_hattiep)
+                            Assert.False(Forms.QL_ban_hang.bt_hattiep.Visible)
+                        End Sub)
+            Assert.Equal(0, Bill(program)("tamtinh"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub XuatBillClosesTheSessionAndTheDaysBillListShowsItWithItsTotal()
+        Using program As ProgramUnderTest = Opened()
+            StartSession(program, Forms_(program, "bt_ban_13"), "Bia Sài Gòn", "Trái cây")
+            program.Run(Sub() Press(Forms.QL_ban_hang.bt_xuat_phieu_in))
+            Dim ms As Object = Bill(program)("ms")
+            Assert.Equal(0, Bill(program)("trangthai"))
+            program.Run(Sub() Forms.QL_ban_hang.TabControl1.SelectedIndex = 3)
+            Assert.True(program.Get(Function() Forms.QL_ban_hang.grv_bill.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells(0).Value) = CStr(ms))))
+            program.Run(Sub()
+                            Dim main As QL_ban_hang = Forms.QL_ban_hang
+                            Dim line As DataGridViewRow = main.grv_bill.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = CStr(ms))
+                            Assert.Contains("170,000", line.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.FormattedValue)))
+                            ' A double click shows that bill again, read-only.
+                            Press(main.bt_ban_20)
+                            ClickRow(main.grv_bill, line.Index, twice:=True)
+                            Assert.Equal({"Bia Sài Gòn 20,000 x1 = 20,000", "Trái cây 150,000 x1 = 150,000"}, Lines(main))
+                            Assert.True(main.tx_tong_tien.ReadOnly)
+                        End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CancellingARoomKeepsTheBillAsCancelledAndReturnsTheStock()
+        Using program As ProgramUnderTest = Opened()
+            StartSession(program, Forms_(program, "bt_ban_14"), "Bia Sài Gòn", "Trái cây")
+            Dim ms As Object = Bill(program)("ms")
+            program.Run(Sub() Press(Forms.QL_ban_hang.bt_huyban))
+            Dim row As DataRow = Rows("select * from bill1 where ms=@p0", ms).Rows(0)
+            Assert.Equal(0, row("trangthai"))
+            Assert.Equal(2, row("billhuy"))
+            Assert.Equal(0, Rows("select * from bill_detail1 where ms_ban=@p0", ms).Rows.Count)
+            Assert.Equal(100, Stock("Bia Sài Gòn"))
+            Assert.Equal(10, Stock("Trái cây"))
+            program.Run(Sub() Assert.True(Forms.QL_ban_hang.bt_batdau.Enabled))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MovingMergingAndSplittingRooms()
+        Using program As ProgramUnderTest = Opened()
+            StartSession(program, Forms_(program, "bt_ban_15"), "Bia Sài Gòn")
+            ' Move room 15 to room 16.
+            program.Run(Sub()
+                            Press(Forms.QL_ban_hang.bt_chuyen_ban)
+                            Forms.Move_ban.cb_ban_to.SelectedIndex = 15
+                            Press(Forms.Move_ban.bt_dongy)
+                        End Sub)
+            program.WaitUntil(Function() Forms.QL_ban_hang.bt_ban_16.BackgroundImage.Width = 24 AndAlso Forms.QL_ban_hang.bt_ban_15.BackgroundImage.Width = 16)
+            Dim moved As DataRow = Bill(program)
+            Assert.Equal(16, moved("vt_ban"))
+            Assert.Equal("Phòng 16", moved("name_ban"))
+            ' Ended there, the next session on the selected room opens on the room moved to.
+            program.Run(Sub()
+                            Press(Forms.QL_ban_hang.bt_ketthuc)
+                            Press(Forms.QL_ban_hang.bt_batdau)
+                            ClickRow(Forms.QL_ban_hang.grv_menu, MenuRow(Forms.QL_ban_hang, "Trái cây"))
+                        End Sub)
+            Dim again As DataRow = Bill(program)
+            Assert.Equal(16, again("vt_ban"))
+            StartSession(program, Forms_(program, "bt_ban_17"), "Bia Sài Gòn")
+            program.Run(Sub() Press(Forms.QL_ban_hang.bt_ban_16))
+            ' Merge room 16 into room 17.
+            program.Run(Sub()
+                            Press(Forms.QL_ban_hang.bt_gop_ban)
+                            Forms.Add_ban.cb_ban_to.SelectedIndex = 16
+                            Press(Forms.Add_ban.bt_dongy)
+                        End Sub)
+            program.WaitUntil(Function() Forms.QL_ban_hang.gr_menu_goi.RowCount = 3 AndAlso Forms.QL_ban_hang.lbl_banchon.Text = "Phòng 17")
+            program.Run(Sub() Assert.Equal({"Bia Sài Gòn 20,000 x1 = 20,000", "Trái cây 150,000 x1 = 150,000"}, Lines(Forms.QL_ban_hang).OrderBy(Function(l) l)))
+            Assert.Equal(0, Rows("select * from bill1 where ms=@p0", again("ms")).Rows.Count)
+            ' Split the beer off room 17 into room 18.
+            program.Run(Sub()
+                            Press(Forms.QL_ban_hang.bt_tach_ban)
+                            Dim split As Share_ban = Forms.Share_ban
+                            Dim beer As Integer = split.grv_ban_goc.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "Bia Sài Gòn").Index
+                            ClickRow(split.grv_ban_goc, beer)
+                            Press(split.bt_chuyen_qua)
+                            split.cb_ban_to.SelectedIndex = 17
+                            Press(split.bt_dongy)
+                        End Sub)
+            program.WaitUntil(Function() Forms.QL_ban_hang.gr_menu_goi.RowCount = 2)
+            program.Run(Sub()
+                            Assert.Equal({"Trái cây 150,000 x1 = 150,000"}, Lines(Forms.QL_ban_hang))
+                            Press(Forms.QL_ban_hang.bt_ban_18)
+                            Assert.Equal({"Bia Sài Gòn 20,000 x1 = 20,000"}, Lines(Forms.QL_ban_hang))
+                        End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReopeningTheLastClosedRoomAndDecreasingKeepsTheHistory()
+        Using program As ProgramUnderTest = Opened()
+            Dim room As Button = Forms_(program, "bt_ban_19")
+            StartSession(program, room, "Bia Sài Gòn")
+            program.Run(Sub()
+                            ClickRow(Forms.QL_ban_hang.gr_menu_goi, 0)
+                            Forms.QL_ban_hang.tx_sl_them.Text = "3"
+                            Press(Forms.QL_ban_hang.bt_dat_sl)
+                            Press(Forms.QL_ban_hang.bt_ketthuc)
+                        End Sub)
+            Dim ms As Object = Bill(program)("ms")
+            program.Run(Sub()
+                            Press(Forms.QL_ban_hang.bt_ban_01)
+                            Forms.QL_ban_hang.mm_re_open.PerformClick()
+                            Forms.Re_open.cb_ban_to.SelectedIndex = 18
+                            Press(Forms.Re_open.bt_dongy)
+                        End Sub)
+            program.WaitUntil(Function() Forms.QL_ban_hang.lbl_ms_ban_chon.Text = CStr(ms) AndAlso Forms.QL_ban_hang.gr_menu_goi.RowCount = 2)
+            Dim row As DataRow = Bill(program)
+            Assert.Equal(1, row("trangthai"))
+            Assert.Equal(1, row("billhuy"))
+            program.Run(Sub()
+                            Dim main As QL_ban_hang = Forms.QL_ban_hang
+                            ClickRow(main.gr_menu_goi, 0)
+                            main.tx_sl_them.Text = "1"
+                            Press(main.bt_giam_sl)
+                            Assert.Equal({"Bia Sài Gòn 20,000 x2 = 40,000"}, Lines(main))
+                        End Sub)
+            Dim history As DataRow = Rows("select * from mon_delete where ms_ban=@p0", ms).Rows(0)
+            Assert.Equal("Bia Sài Gòn", history("mon"))
+            Assert.Equal(1.0, history("soluong"))
+            Assert.Equal(20000.0, history("tonggia"))
+            Assert.Equal(98, Stock("Bia Sài Gòn"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AtTheNextStartRoomsWithAnOpenBillLightUpAgain()
+        Dim account As String
+        Using program As ProgramUnderTest = Opened()
+            account = program.Get(Function() Forms.Form1.tx_taikhoan.Text)
+            StartSession(program, Forms_(program, "bt_ban_21"), "Bia Sài Gòn")
+            StartSession(program, Forms_(program, "bt_ban_22"))
+        End Using
+        Using program As New ProgramUnderTest()
+            program.Run(Sub()
+                            Forms.Form1.tx_taikhoan.Text = account
+                            Forms.Form1.tx_pass.Text = "secret1"
+                            Press(Forms.Form1.bt_dangnhap)
+                        End Sub)
+            program.WaitUntil(Function() Forms.QL_ban_hang.Visible)
+            program.Run(Sub()
+                            Dim main As QL_ban_hang = Forms.QL_ban_hang
+                            Assert.Equal(24, main.bt_ban_21.BackgroundImage.Width)
+                            Assert.Equal(24, main.bt_ban_22.BackgroundImage.Width)
+                            Assert.Equal(16, main.bt_ban_23.BackgroundImage.Width)
+                            Assert.Equal("Phòng 21", main.lbl_banchon.Text)
+                            Assert.Equal({"Bia Sài Gòn 20,000 x1 = 20,000"}, Lines(main))
+                        End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheHourChargeOfAnOpenRoomStaysRightAfterTheLedgerReloads()
+        Using program As ProgramUnderTest = Opened()
+            Dim room As Button = Forms_(program, "bt_ban_23")
+            StartSession(program, room)
+            RunFor(program, room, 60)
+            program.Run(Sub()
+                            Forms.QL_ban_hang.mm_pc.PerformClick()
+                            Forms.pr_phieu_chi.tx_name.Text = "Chợ"
+                            Forms.pr_phieu_chi.tx_tien.Text = "10000"
+                            Press(Forms.pr_phieu_chi.bt_save_close)
+                        End Sub)
+            program.WaitUntil(Function() Not Forms.QL_ban_hang.ti_load_thuchi.Enabled AndAlso Forms.QL_ban_hang.gr_thuchi.RowCount > 1)
+            program.Run(Sub() Press(Forms.QL_ban_hang.bt_ketthuc))
+            Assert.Contains(CDbl(Bill(program)("tien_gio")), DayPrices)
+        End Using
+    End Sub
 End Class
