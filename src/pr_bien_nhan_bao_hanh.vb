@@ -1,3 +1,10 @@
+''' <summary>
+''' A voucher laid out as pr_phieu_chi with its own title, for which no table exists: it is typed
+''' in and printed, nothing is saved, and the main window shows again when it closes.
+''' </summary>
 Public Class pr_bien_nhan_bao_hanh
-    Inherits Form
+
+    Public Overrides Function add_phieu() As Boolean
+        Return False
+    End Function
 End Class

@@ -20,7 +20,7 @@ Public Class pr_phieu_chi
     Dim sothuc2 As Double
     Dim sothuc3 As Double
     Dim tong4 As Double
-    Dim ton As Double = 0
+    Protected ton As Double = 0
 
 
     Private WithEvents printDocument1 As New PrintDocument()
@@ -158,7 +158,7 @@ Public Class pr_phieu_chi
 
         End Try
     End Sub
-    Function add_phieu() As Boolean
+    Overridable Function add_phieu() As Boolean
         Dim result As Boolean
         ' Quantity is fixed at 1, so the line total equals the amount.
         Dim chi_sl As Double = 1
