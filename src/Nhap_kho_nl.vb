@@ -622,7 +622,7 @@ Public Class Nhap_kho_nl
         pagesetup.Margins.Left = 5
         ' Only the pair "1" and "2" selects the layout shifted 120 units right. Every other
         ' setting prints with print_now.
-        If QL_ban_hang.lbl_pr_paper.Text = "1" And QL_ban_hang.lbl_pr_machine.Text = "2" Then
+        If Form1.tx_pr_paper.Text = "1" And Form1.tx_pr_machine.Text = "2" Then
             print_now_center.DefaultPageSettings = pagesetup
             print_now_center.Print()
         Else

@@ -76,7 +76,7 @@ Public Class pr_hoa_don_k57
             pg_Set_K80.Margins.Left = 5
             ' "0" selects the 57 mm layout and any other value the 80 mm one. Both use the same
             ' page settings.
-            If (QL_ban_hang.lbl_pr_paper.Text = "0") Then
+            If (Form1.tx_pr_paper.Text = "0") Then
                 ' in khổ giấy chuẩn 57mm
                 print_now_k57.DefaultPageSettings = pg_Set_K80
                 print_now_k57.Print()

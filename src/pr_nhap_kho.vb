@@ -53,7 +53,7 @@ Public Class pr_nhap_kho
         pageSet.Margins.Left = 5
         ' Only paper "1" together with machine "2" selects the shifted layout. Every other
         ' combination prints the standard one.
-        If (QL_ban_hang.lbl_pr_paper.Text = "1" And QL_ban_hang.lbl_pr_machine.Text = "2") Then
+        If (Form1.tx_pr_paper.Text = "1" And Form1.tx_pr_machine.Text = "2") Then
             print_now_center.DefaultPageSettings = pageSet
             ' PrintPage never sets HasMorePages, so each print is exactly one page. Rows below the
             ' page edge are not printed.

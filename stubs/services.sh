@@ -1,7 +1,7 @@
 # Starts the stand-ins that the program needs on this machine; sourced by tests/run and
 # stubs/start-program. A display (Xvfb) unless one is set, the printer (CUPS with the cups-pdf
 # driver as the default printer: each printed page lands as a PDF in ~/PDF), and the SQL Server
-# stand-in (stubs/SqlServerStandIn) on 127.0.0.1:1433.
+# stand-in (stubs/SqlServerStandIn) on 127.0.0.1:1433. A second printer PDF2 prints the same way.
 
 start_display() {
     if [ -z "${DISPLAY:-}" ]; then
@@ -24,6 +24,10 @@ start_printer() {
     if ! lpstat -d 2>/dev/null | grep -q 'PDF'; then
         $sudo lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
         $sudo lpadmin -d PDF
+    fi
+    # A second printer, for choosing one by name.
+    if ! lpstat -p PDF2 >/dev/null 2>&1; then
+        $sudo lpadmin -p PDF2 -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
     fi
 }
 

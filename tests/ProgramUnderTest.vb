@@ -50,8 +50,18 @@ Friend NotInheritable Class ProgramUnderTest
         End SyncLock
     End Sub
 
+    ''' <summary>The file that the next file dialog the program opens gets, as a user picks it.</summary>
+    Public FileToChoose As String
+
     Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If form.GetType().Name = "DialogForm" AndAlso form.Visible AndAlso form.Modal AndAlso FileToChoose IsNot Nothing AndAlso Not answered.Contains(form) Then
+                answered.Add(form)
+                Dim controls As List(Of Control) = AllControls(form)
+                controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileToChoose
+                FileToChoose = Nothing
+                controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+            End If
             If form.GetType().Name = "MessageBoxForm" AndAlso form.Visible AndAlso form.Modal AndAlso Not answered.Contains(form) Then
                 answered.Add(form)
                 Dim text As String = CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
@@ -67,6 +77,15 @@ Friend NotInheritable Class ProgramUnderTest
             End If
         Next
     End Sub
+
+    Private Shared Function AllControls(parent As Control) As List(Of Control)
+        Dim result As New List(Of Control)
+        For Each child As Control In parent.Controls
+            result.Add(child)
+            result.AddRange(AllControls(child))
+        Next
+        Return result
+    End Function
 
     ''' <summary>Runs a step on the program's thread and returns when it has ended.</summary>
     Public Sub Run(action As Action)
