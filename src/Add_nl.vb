@@ -113,7 +113,7 @@ Public Class Add_nl
             If dt.Rows.Count > 0 Then
                 lbl_ms_hang.Text = dt.Rows(0)("ms")
                 tx_select.Text = dt.Rows(0)("name")
-                If dt.Rows(0)("images").ToString <> "" Then
+                If FileIO.FileSystem.FileExists(dt.Rows(0)("images").ToString) Then
                     pb_logo.Load(dt.Rows(0)("images"))
                     pb_logo.SizeMode = PictureBoxSizeMode.StretchImage
                 Else
@@ -414,7 +414,7 @@ Public Class Add_nl
                 ' a following change or remove acts on that record.
                 lbl_ms_hang.Text = dt.Rows(0)("ms")
                 tx_select.Text = dt.Rows(0)("name")
-                If dt.Rows(0)("images").ToString <> "" Then
+                If FileIO.FileSystem.FileExists(dt.Rows(0)("images").ToString) Then
                     pb_logo.Load(dt.Rows(0)("images"))
                     pb_logo.SizeMode = PictureBoxSizeMode.StretchImage
                 Else

@@ -569,7 +569,7 @@ Public Class Nhap_kho_nl
                         ' In this step the table is picked from cell 8. A waste percentage other
                         ' than 0 or empty routes the row to nguyenlieu; anything else goes to
                         ' hang.
-                        If grv_bill.Rows(i).Cells(8).Value.ToString <> 0 And grv_bill.Rows(i).Cells(8).Value.ToString <> "" Then
+                        If grv_bill.Rows(i).Cells(7).Value.ToString <> "0" Then
                             sothuc2 = Format(grv_bill.Rows(i).Cells(8).Value, "")
                             ' Reverses the raw-material entry. soluong falls by the quantity less
                             ' waste and soluongnhap by the full quantity, so cell 8 must still

@@ -336,7 +336,7 @@ Partial Public Class QL_ban_hang
             gr_menu_goi.Rows(gr_menu_goi.Rows.Count - 1).Cells(7).Value = tong4
         End If
 
-        tx_tien_thuc_don.Text = If(tong4 <> 0, Format(tong4, "#,#.#"), CStr(tong4))
+        tx_tien_thuc_don.Text = gr_menu_goi.Rows(gr_menu_goi.Rows.Count - 1).Cells(7).Value
         tinh_tong_tien()
     End Sub
     Private Sub update_giaban_menugoi()

@@ -187,7 +187,7 @@ Partial Public Class QL_ban_hang
                     gr_menu_goi.Rows(gr_menu_goi.Rows.Count - 1).Cells(7).Value = tong4
                 End If
                 ' The bill amount box takes the formatted total text, separators included.
-                tx_tien_thuc_don.Text = If(tong4 <> 0, Format(tong4, "#,#.#"), CStr(tong4))
+                tx_tien_thuc_don.Text = gr_menu_goi.Rows(gr_menu_goi.Rows.Count - 1).Cells(7).Value
 
                 ' After loading, the last ordered item becomes the current selection.
                 Dim vt As Integer = gr_menu_goi.Rows.Count - 2

@@ -41,7 +41,6 @@ Partial Public Class QL_ban_hang
             Else
                 pr_hoa_don.Show()
                 pr_hoa_don.lbl_title.Text = title_bill
-                pr_hoa_don.grv_bill.AllowUserToAddRows = True
                 pr_hoa_don.grv_bill.Rows.Clear()
                 Dim r, c2 As Int32
                 ' Rows.Count - 2 leaves out the grid's trailing new-entry row, so only committed
@@ -123,9 +122,6 @@ Partial Public Class QL_ban_hang
 
                 ' The total goes into the trailing new-entry row itself at Count - 1, so it always
                 ' appears as the last line, after any extra rows added above.
-                ' The total goes into a row of its own: the row for new records keeps no value on Mono.
-                pr_hoa_don.grv_bill.AllowUserToAddRows = False
-                pr_hoa_don.grv_bill.Rows.Add()
                 pr_hoa_don.grv_bill.Rows(pr_hoa_don.grv_bill.Rows.Count - 1).Cells(3).Style.Font = New Font("Arial", 11, FontStyle.Bold)
                 pr_hoa_don.grv_bill.Rows(pr_hoa_don.grv_bill.Rows.Count - 1).Cells(7).Style.Font = New Font("Arial", 11, FontStyle.Bold)
                 pr_hoa_don.grv_bill.Rows(pr_hoa_don.grv_bill.Rows.Count - 1).Cells(3).Value = title_tongtien

@@ -134,7 +134,7 @@ Public Class Tao_hang_moi
             If dt.Rows.Count > 0 Then
                 lbl_ms_hang.Text = dt.Rows(0)("ms")
                 tx_select.Text = dt.Rows(0)("name")
-                If dt.Rows(0)("images").ToString <> "" Then
+                If FileIO.FileSystem.FileExists(dt.Rows(0)("images").ToString) Then
                     pb_logo.Load(dt.Rows(0)("images"))
                     pb_logo.SizeMode = PictureBoxSizeMode.StretchImage
                 Else
@@ -480,7 +480,7 @@ Public Class Tao_hang_moi
             If dt.Rows.Count > 0 Then
                 lbl_ms_hang.Text = dt.Rows(0)("ms")
                 tx_select.Text = dt.Rows(0)("name")
-                If dt.Rows(0)("images").ToString <> "" Then
+                If FileIO.FileSystem.FileExists(dt.Rows(0)("images").ToString) Then
                     pb_logo.Load(dt.Rows(0)("images"))
                     pb_logo.SizeMode = PictureBoxSizeMode.StretchImage
                 Else

@@ -96,6 +96,7 @@ Friend NotInheritable Class ProgramUnderTest
     End Sub
 
     Public Function [Get](Of T)(func As Func(Of T)) As T
+        If Thread.CurrentThread Is ui Then Return func()
         Dim result As IAsyncResult = marshal.BeginInvoke(func)
         While Not result.AsyncWaitHandle.WaitOne(100)
             If Not ui.IsAlive Then Throw New InvalidOperationException("the program has ended")

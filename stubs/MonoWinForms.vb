@@ -1,0 +1,66 @@
+' Stand-in for two behaviours of the .NET Framework's WinForms that Mono's lacks and that the
+' program relies on, compiled into the program only when the build is not on Windows. At start it
+' patches Mono's WinForms (through the Harmony library) to behave as on Windows:
+' - A cell of the row for new records of a DataGridView that is not bound to data keeps the value
+'   the program writes into it; Mono's DataGridViewCell.GetValue returns the column's default
+'   there. The program writes the last record of its lists and every total row into that row.
+' - Setting ListControl.ValueMember raises SelectedValueChanged; Mono's setter does not. The
+'   program loads a list when a combo box bound to a table gets its value member.
+' - ListControl.SelectedValue finds the item whose value equals the one given once converted to
+'   the type of the values (a number given as text finds that number); Mono's compares as given.
+Namespace My
+    Partial Friend Class MyApplication
+        Private Sub PatchWinForms(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
+            MonoWinForms.Install()
+        End Sub
+    End Class
+End Namespace
+
+Friend Module MonoWinForms
+    Private installed As Boolean
+    Private ReadOnly stored As Reflection.FieldInfo = GetType(DataGridViewCell).GetField("valuex", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    Private ReadOnly selectedValueChanged As Reflection.MethodInfo = GetType(ListControl).GetMethod("OnSelectedValueChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+    Friend Sub Install()
+        If installed Then Return
+        installed = True
+        Dim patcher As New HarmonyLib.Harmony("Phan_mem_ban_ao_quan.MonoWinForms")
+        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(DataGridViewCell), "GetValue"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(GetValuePrefix)))
+        patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "ValueMember"),
+                      prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ValueMemberPrefix)),
+                      postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ValueMemberPostfix)))
+        patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "SelectedValue"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(SelectedValuePrefix)))
+    End Sub
+
+    ''' <summary>For the row for new records of an unbound grid, the value written into the cell.</summary>
+    Friend Function GetValuePrefix(__instance As DataGridViewCell, ByRef __result As Object) As Boolean
+        Dim grid As DataGridView = __instance.DataGridView
+        If grid IsNot Nothing AndAlso grid.DataSource Is Nothing AndAlso __instance.OwningRow IsNot Nothing AndAlso
+           __instance.OwningRow.Index >= 0 AndAlso __instance.OwningRow.Index = grid.NewRowIndex Then
+            __result = stored.GetValue(__instance)
+            Return False
+        End If
+        Return True
+    End Function
+
+    Friend Sub ValueMemberPrefix(__instance As ListControl, ByRef __state As String)
+        __state = __instance.ValueMember
+    End Sub
+
+    Friend Sub ValueMemberPostfix(__instance As ListControl, __state As String)
+        If __instance.ValueMember <> __state Then selectedValueChanged.Invoke(__instance, {EventArgs.Empty})
+    End Sub
+
+    Friend Sub SelectedValuePrefix(__instance As ListControl, ByRef value As Object)
+        If value Is Nothing OrElse __instance.DataSource Is Nothing OrElse __instance.ValueMember = "" OrElse __instance.BindingContext Is Nothing Then Return
+        For Each item As Object In CType(__instance.BindingContext(__instance.DataSource), CurrencyManager).List
+            Dim member As ComponentModel.PropertyDescriptor = ComponentModel.TypeDescriptor.GetProperties(item).Find(__instance.ValueMember, True)
+            Dim itemValue As Object = If(member Is Nothing, Nothing, member.GetValue(item))
+            If itemValue IsNot Nothing AndAlso itemValue.GetType() IsNot value.GetType() AndAlso
+               Convert.ToString(itemValue, Globalization.CultureInfo.InvariantCulture) = Convert.ToString(value, Globalization.CultureInfo.InvariantCulture) Then
+                value = itemValue
+                Return
+            End If
+        Next
+    End Sub
+End Module
