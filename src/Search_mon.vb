@@ -49,7 +49,7 @@ Public Class Search_mon
         ' cb_print1 is a drop-down list, so a saved name that isn't an installed printer does not
         ' stay in Text. The check then falls back to the default printer of a new PrinterSettings.
         cb_print1.Text = Form1.tx_pr_1.Text
-        If Not cb_print1.Text.Contains(Form1.tx_pr_1.Text) Then
+        If cb_print1.SelectedIndex < 0 Then
             Dim ps As New System.Drawing.Printing.PrinterSettings
             cb_print1.Text = ps.PrinterName
         End If

@@ -1,5 +1,5 @@
-' Stand-in for two behaviours of the .NET Framework's WinForms that Mono's lacks and that the
-' program relies on, compiled into the program only when the build is not on Windows. At start it
+' Stand-in for behaviours of the .NET Framework's WinForms and printing that Mono's lack and that
+' the program relies on, compiled into the program only when the build is not on Windows. At start it
 ' patches Mono's WinForms (through the Harmony library) to behave as on Windows:
 ' - A cell of the row for new records of a DataGridView that is not bound to data keeps the value
 '   the program writes into it; Mono's DataGridViewCell.GetValue returns the column's default
@@ -8,6 +8,8 @@
 '   program loads a list when a combo box bound to a table gets its value member.
 ' - ListControl.SelectedValue finds the item whose value equals the one given once converted to
 '   the type of the values (a number given as text finds that number); Mono's compares as given.
+' - A page is drawn in hundredths of an inch, as PrintPageEventArgs.PageBounds says; Mono's printer
+'   graphics take a unit as a point, so every page came out larger by 100/72.
 Namespace My
     Partial Friend Class MyApplication
         Private Sub PatchWinForms(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
@@ -30,6 +32,7 @@ Friend Module MonoWinForms
                       prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ValueMemberPrefix)),
                       postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ValueMemberPostfix)))
         patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "SelectedValue"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(SelectedValuePrefix)))
+        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Printing.PrintDocument), "OnPrintPage"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(PrintPagePrefix)))
     End Sub
 
     ''' <summary>For the row for new records of an unbound grid, the value written into the cell.</summary>
@@ -62,5 +65,9 @@ Friend Module MonoWinForms
                 Return
             End If
         Next
+    End Sub
+
+    Friend Sub PrintPagePrefix(e As Printing.PrintPageEventArgs)
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
     End Sub
 End Module
