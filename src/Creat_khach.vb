@@ -188,7 +188,7 @@ Public Class Creat_khach
                 tx_sdt.Text = dt.Rows(0)("sdt")
                 tx_diachi.Text = dt.Rows(0)("diachi")
                 tx_email.Text = dt.Rows(0)("email")
-                cb_code_vip.Text = dt.Rows(0)("vip")
+                cb_code_vip.SelectedValue = dt.Rows(0)("vip")
                 cb_phong.SelectedValue = dt.Rows(0)("ms_phong")
                 ' An empty room selection locks the room picker and all edit buttons. A selected
                 ' room leaves Add disabled and enables Change and Remove.
@@ -346,7 +346,7 @@ Public Class Creat_khach
                     tx_sdt.Text = dt.Rows(0)("sdt")
                     tx_diachi.Text = dt.Rows(0)("diachi")
                     tx_email.Text = dt.Rows(0)("email")
-                    cb_code_vip.Text = dt.Rows(0)("vip")
+                    cb_code_vip.SelectedValue = dt.Rows(0)("vip")
                     bt_add.Enabled = False
                     bt_change.Enabled = True
                     bt_remove.Enabled = True
@@ -608,7 +608,7 @@ Public Class Creat_khach
                     tx_sdt.Text = dt.Rows(0)("sdt")
                     tx_diachi.Text = dt.Rows(0)("diachi")
                     tx_email.Text = dt.Rows(0)("email")
-                    cb_code_vip.Text = dt.Rows(0)("vip")
+                    cb_code_vip.SelectedValue = dt.Rows(0)("vip")
                 End If
             Else
                 If MsgBox("Bạn chắc chắn muốn thay đổi?", MsgBoxStyle.YesNo, "Chú ý!") = vbYes Then

@@ -138,7 +138,7 @@ Public Class Datphong
                 tx_sdt.Text = dt.Rows(0).Item("sdt")
                 tx_diachi.Text = dt.Rows(0).Item("diachi")
                 tx_email.Text = dt.Rows(0).Item("email")
-                cb_code_vip.Text = dt.Rows(0).Item("vip")
+                cb_code_vip.SelectedValue = dt.Rows(0).Item("vip")
                 Return True
             Else
                 Return False

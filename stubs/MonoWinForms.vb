@@ -21,6 +21,7 @@ End Namespace
 Friend Module MonoWinForms
     Private installed As Boolean
     Private ReadOnly stored As Reflection.FieldInfo = GetType(DataGridViewCell).GetField("valuex", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    Private ReadOnly gridOfRows As Reflection.PropertyInfo = GetType(DataGridViewRowCollection).GetProperty("DataGridView", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
     Private ReadOnly selectedValueChanged As Reflection.MethodInfo = GetType(ListControl).GetMethod("OnSelectedValueChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
     Friend Sub Install()
@@ -28,6 +29,7 @@ Friend Module MonoWinForms
         installed = True
         Dim patcher As New HarmonyLib.Harmony("Phan_mem_ban_ao_quan.MonoWinForms")
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(DataGridViewCell), "GetValue"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(GetValuePrefix)))
+        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(DataGridViewRowCollection), "Clear"), postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(RowsClearPostfix)))
         patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "ValueMember"),
                       prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ValueMemberPrefix)),
                       postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ValueMemberPostfix)))
@@ -45,6 +47,15 @@ Friend Module MonoWinForms
         End If
         Return True
     End Function
+
+    ''' <summary>After the rows of an unbound grid are cleared, its row for new records holds no value.</summary>
+    Friend Sub RowsClearPostfix(__instance As DataGridViewRowCollection)
+        Dim grid As DataGridView = CType(gridOfRows.GetValue(__instance), DataGridView)
+        If grid Is Nothing OrElse grid.DataSource IsNot Nothing OrElse grid.NewRowIndex < 0 Then Return
+        For Each cell As DataGridViewCell In grid.Rows(grid.NewRowIndex).Cells
+            stored.SetValue(cell, Nothing)
+        Next
+    End Sub
 
     Friend Sub ValueMemberPrefix(__instance As ListControl, ByRef __state As String)
         __state = __instance.ValueMember

@@ -69,11 +69,12 @@ Friend NotInheritable Class ProgramUnderTest
                 SyncLock Messages
                     Messages.Add(form.Text & ": " & text)
                 End SyncLock
-                Dim choice As DialogResult
+                Dim choice As String
                 SyncLock answers
-                    choice = If(answers.Count > 0, answers.Dequeue(), buttons.First(Function(b) b IsNot Nothing).DialogResult)
+                    choice = If(answers.Count > 0, answers.Dequeue().ToString(), buttons.First(Function(b) b IsNot Nothing).Text)
                 End SyncLock
-                buttons.First(Function(b) b IsNot Nothing AndAlso b.DialogResult = choice).PerformClick()
+                ' Mono's buttons answer through their click handlers; their text names the answer.
+                buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = choice).PerformClick()
             End If
         Next
     End Sub
