@@ -11,6 +11,16 @@ Public Class SettingsTests
         Return program
     End Function
 
+    ''' <summary>Phiếu in > Phiếu thu: a receipt voucher saved into the ledger.</summary>
+    Private Shared Sub Receipt(program As ProgramUnderTest, name As String, amount As Double)
+        program.Run(Sub()
+                        Forms.QL_ban_hang.mm_pt.PerformClick()
+                        Forms.pr_phieu_thu.tx_name.Text = name
+                        Forms.pr_phieu_thu.tx_tien.Text = amount.ToString()
+                        Press(Forms.pr_phieu_thu.bt_save_close)
+                    End Sub)
+    End Sub
+
     <Fact>
     Public Sub TheChainInfoAndLogoShowOnTheLoginWindowAndTheBillAndAChainIsAddedWithinTheQuota()
         Using program As ProgramUnderTest = Shop()
@@ -126,12 +136,9 @@ Public Class SettingsTests
                             Press(Forms.QL_ban_hang.bt_batdau)
                             ClickRow(Forms.QL_ban_hang.grv_menu, 0)
                             Press(Forms.QL_ban_hang.bt_ketthuc)
-                            Forms.QL_ban_hang.mm_pt.PerformClick()
-                            Forms.pr_phieu_thu.tx_name.Text = "Chủ"
-                            Forms.pr_phieu_thu.tx_tien.Text = "700000"
-                            Press(Forms.pr_phieu_thu.bt_save_close)
                         End Sub)
             ownerBill = program.Get(Function() Forms.QL_ban_hang.lbl_ms_ban_chon.Text)
+            Receipt(program, "Chủ", 700000)
         End Using
         Using program As New ProgramUnderTest()
             program.Run(Sub()
@@ -170,5 +177,172 @@ Public Class SettingsTests
             program.WaitUntil(Function() Not Forms.QL_ban_hang.ti_load_thuchi_search.Enabled)
             Assert.Equal(0, program.Get(Function() Forms.QL_ban_hang.gr_thuchi.Rows.Cast(Of DataGridViewRow)().Count(Function(r) CStr(r.Cells(5).Value) <> "")))
         End Using
+    End Sub
+    ''' <summary>Selects a room of the main window and returns its hour charge after the session has run an hour.</summary>
+    Private Shared Function HourCharge(program As ProgramUnderTest, room As String) As String
+        Dim button As Button = program.Get(Function() CType(Forms.QL_ban_hang.Controls.Find(room, True).Single(), Button))
+        program.Run(Sub()
+                        Press(button)
+                        Press(Forms.QL_ban_hang.bt_batdau)
+                    End Sub)
+        Execute("update bill1 set batdau=@p0 where ms=@p1", DateTime.Now.AddMinutes(-60), program.Get(Function() Forms.QL_ban_hang.lbl_ms_ban_chon.Text))
+        Return program.Get(Function()
+                               Press(button)
+                               Return Forms.QL_ban_hang.tx_tien_gio.Text
+                           End Function)
+    End Function
+
+    <Fact>
+    Public Sub RoomTypesAndRoomsAreChangedAndRemovedAndTheSalesScreenFollows()
+        Using program As ProgramUnderTest = Shop()
+            program.Run(Sub()
+                            Forms.QL_ban_hang.mm_dongia.PerformClick()
+                            Dim kinds As Kindphong = Forms.Kindphong
+                            ClickRow(kinds.gr_kindphong, 0)
+                            For Each price As TextBox In {kinds.tx_gia1, kinds.tx_gia2, kinds.tx_gia3, kinds.tx_gia4}
+                                price.Text = "90000"
+                            Next
+                            Press(kinds.bt_change)
+                            Press(kinds.bt_recreat)
+                            kinds.tx_namelp.Text = "Phòng VIP"
+                            For Each price As TextBox In {kinds.tx_gia1, kinds.tx_gia2, kinds.tx_gia3, kinds.tx_gia4}
+                                price.Text = "150000"
+                            Next
+                            Press(kinds.bt_create)
+                            kinds.Close()
+                            ' Room 5 renamed and made a VIP room; rooms 10 to 12 too.
+                            Forms.QL_ban_hang.mm_khaibaophong.PerformClick()
+                            Dim rooms As Phong = Forms.Phong
+                            ClickRow(rooms.gr_phong, 4)
+                            rooms.tx_phong.Text = "VIP 05"
+                            rooms.cb_kindp.SelectedIndex = rooms.cb_kindp.FindStringExact("Phòng VIP")
+                            Press(rooms.bt_change)
+                            rooms.cb_phong1.SelectedIndex = 11
+                            rooms.cb_phong_so2.SelectedIndex = 9
+                            rooms.cb_kindp2.SelectedIndex = rooms.cb_kindp2.FindStringExact("Phòng VIP")
+                            Press(rooms.bt_change2)
+                            rooms.Close()
+                        End Sub)
+            program.WaitUntil(Function() Forms.QL_ban_hang.lbl_name_ban_05.Text = "VIP 05")
+            Dim vip As Object = Scalar("select ms from kindphong where namelp=@p0 and ms_company=@p1", "Phòng VIP", Company(program))
+            Assert.Equal({"VIP 05", "Phòng 10", "Phòng 11", "Phòng 12"}, Rows("select namep from phong where kindp=@p0 order by ms", vip).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            Assert.Equal("90,000", HourCharge(program, "bt_ban_01"))
+            Assert.Equal("150,000", HourCharge(program, "bt_ban_05"))
+            program.Run(Sub()
+                            Forms.QL_ban_hang.mm_dongia.PerformClick()
+                            ClickRow(Forms.Kindphong.gr_kindphong, 1)
+                            Press(Forms.Kindphong.bt_remove)
+                            Forms.Kindphong.Close()
+                            Forms.QL_ban_hang.mm_khaibaophong.PerformClick()
+                            Press(Forms.Phong.bt_remove)
+                            Assert.True(Forms.Phong.bt_create.Enabled)
+                            Forms.Phong.Close()
+                        End Sub)
+            Assert.Empty(Rows("select * from kindphong where ms=@p0", vip).Rows)
+            Assert.Empty(Rows("select * from phong where ms_company=@p0", Company(program)).Rows)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithThePromotionRemovedAndNoHistoryKeptACancelledBillIsDeletedAtFullPrice()
+        Using program As ProgramUnderTest = Shop()
+            program.Run(Sub()
+                            Forms.QL_ban_hang.mm_khuyenmai.PerformClick()
+                            Forms.Khuyenmai.tx_giam.Text = "10"
+                            Forms.Khuyenmai.pi_1.Value = DateTime.Today.AddDays(-1)
+                            Forms.Khuyenmai.pi_2.Value = DateTime.Today.AddDays(1)
+                            Press(Forms.Khuyenmai.bt_tao)
+                            Press(Forms.Khuyenmai.bt_huy)
+                            Forms.Khuyenmai.Close()
+                            Forms.QL_ban_hang.mm_savehistory.PerformClick()
+                            Assert.False(Forms.Savehistory.bt_save.Enabled)
+                            Forms.Savehistory.cb_savehistory.SelectedIndex = 0
+                            Press(Forms.Savehistory.bt_save)
+                            Forms.Savehistory.Close()
+                        End Sub)
+            Assert.True(program.Shown("Hủy khuyến mãi thành công!"))
+            Assert.Empty(Rows("select * from khuyenmai where ms_chuoi=@p0", program.Get(Function() Forms.Form1.tx_ms_chuoi.Text)).Rows)
+            Assert.Equal("0", CStr(Scalar("select savehistory from taikhoan where ms=@p0", Company(program))))
+            program.WaitUntil(Function() Not Forms.QL_ban_hang.ti_km.Enabled)
+            Assert.Equal("60,000", HourCharge(program, "bt_ban_02"))
+            Dim bill As String = program.Get(Function()
+                                                 Assert.Equal("0", Forms.QL_ban_hang.tx_tien_giam.Text)
+                                                 Press(Forms.QL_ban_hang.bt_huyban)
+                                                 Return Forms.QL_ban_hang.lbl_ms_ban_chon.Text
+                                             End Function)
+            Assert.Empty(Rows("select * from bill1 where ms=@p0", bill).Rows)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheShiftPutsTheStaffMembersBillsIntoTheLedgerAndEndsTheProgram()
+        Using program As ProgramUnderTest = Shop()
+            Receipt(program, "Quỹ đầu ca", 700000)
+            For Each room As String In {"bt_ban_01", "bt_ban_02"}
+                program.Run(Sub()
+                                Press(CType(Forms.QL_ban_hang.Controls.Find(room, True).Single(), Button))
+                                Press(Forms.QL_ban_hang.bt_batdau)
+                                ClickRow(Forms.QL_ban_hang.grv_menu, 0)
+                                Press(Forms.QL_ban_hang.bt_ketthuc)
+                            End Sub)
+            Next
+            Dim login As String = program.Get(Function() Forms.Form1.tx_ms_login.Text)
+            Dim total As Double = CDbl(Scalar("select sum(tongtien) from bill1 where ms_nv=@p0", login))
+            Assert.True(total >= 40000)
+            ' "Đóng khung này" only closes the dialog.
+            program.Run(Sub()
+                            Forms.QL_ban_hang.mm_thoat.PerformClick()
+                            Press(Forms.Ketthucca.bt_dong)
+                            Assert.True(Forms.QL_ban_hang.Visible)
+                            Forms.QL_ban_hang.mm_thoat.PerformClick()
+                        End Sub)
+            program.Run(Sub() Press(Forms.Ketthucca.bt_save_login))
+            Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
+            While program.Running AndAlso DateTime.Now < deadline
+                Thread.Sleep(50)
+            End While
+            Assert.False(program.Running)
+            Dim row As DataRow = Rows("select * from thuchi where ms_nv=@p0 order by ms desc", login).Rows(0)
+            Assert.Equal(0, row("kind"))
+            Assert.Equal(total, row("thu_thanhtien"))
+            Assert.Equal(700000 + total, row("ton"))
+            Assert.Empty(Rows("select * from bill1 where ms_nv=@p0 and chotca=0", login).Rows)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub HelpShowsTheExpiryAndTheVersionAndANewerVersionIsDownloaded()
+        Dim setup As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".exe")
+        IO.File.WriteAllText(setup, "setup")
+        Using program As ProgramUnderTest = LoggedIn()
+            ' The login window's update check has run.
+            program.WaitUntil(Function() Forms.Form1.tx_version_new.Text <> "")
+            program.Run(Sub()
+                            Forms.QL_ban_hang.mm_limit.PerformClick()
+                            Forms.QL_ban_hang.mm_infoversion.PerformClick()
+                        End Sub)
+            Assert.Equal({"Hạn sử dụng !: Tài khoản của bạn hết hạng vào " & DateTime.Today.AddDays(8).ToString("dd/MM/yyyy") & " !",
+                          "Phiên bản đang sử dụng Version - 1.6.0.2  !: Bạn đang dùng phiên bản mới nhất !"}, program.Messages.Skip(program.Messages.Count - 2))
+        End Using
+        Execute("update upversion set version=@p0, loadsetup=@p1 where kindfor=0", "1.6.0.3", New Uri(setup).AbsoluteUri)
+        Try
+            Dim program As New ProgramUnderTest()
+            ' At the start the login window offers the new version: not now.
+            program.Answer(DialogResult.Cancel)
+            program.WaitUntil(Function() program.Shown("Đã có phiên bản mới Version - 1.6.0.3"))
+            Register(program)
+            program.Run(Sub() Forms.Form1.bt_dangnhap.PerformClick())
+            program.WaitUntil(Function() Forms.QL_ban_hang.Visible)
+            program.WaitUntil(Function() Forms.Form1.tx_version_new.Text <> "")
+            ' Agreeing downloads the setup under the name the program gives it in its folder.
+            Dim download As String = IO.Path.GetDirectoryName(GetType(Form1).Assembly.Location) & "\dravedex_update.exe"
+            program.Run(Sub() Forms.QL_ban_hang.mm_infoversion.PerformClick())
+            program.WaitUntil(Function() Forms.update_version.Visible)
+            Assert.Equal("setup", IO.File.ReadAllText(download))
+            Assert.True(program.Shown("Đã có phiên bản mới Version - 1.6.0.3  !: Hãy nâng cấp"))
+            program.Dispose()
+            IO.File.Delete(download)
+        Finally
+            Execute("update upversion set version=@p0, loadsetup=@p1 where kindfor=0", "1.6.0.2", "")
+        End Try
     End Sub
 End Class
