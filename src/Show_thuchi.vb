@@ -22,12 +22,13 @@ Public Class Show_thuchi
                     Label19.Text = "Người thu tiền"
                     Label20.Text = "Người nộp tiền"
                     tx_tien.Text = Format(row("thu_thanhtien"), "#,0")
+                Else
+                    tx_tien.Text = Format(row("chi_thanhtien"), "#,0")
                 End If
                 tx_name.Text = row("name_khach").ToString
                 tx_diachi.Text = row("diachi_khach").ToString
                 tx_dt.Text = row("sdt_khach").ToString
                 tx_diengiai.Text = row("diengiai").ToString
-                If row("kind").ToString <> "0" Then tx_tien.Text = Format(row("chi_thanhtien"), "#,0")
                 TextBox6.Text = Format(row("ton"), "#,0")
                 Label13.Text = Format(thoigian, "HH:mm") & " Ngày"
                 lbl_ngay.Text = thoigian.Day
