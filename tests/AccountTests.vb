@@ -85,10 +85,6 @@ Public Class AccountTests
     Public Sub ExitOnTheLoginWindowEndsTheProgram()
         Dim program As New ProgramUnderTest()
         program.Run(Sub() Forms.Form1.bt_thoat.PerformClick())
-        Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
-        While program.Running AndAlso DateTime.Now < deadline
-            Thread.Sleep(50)
-        End While
-        Assert.False(program.Running)
+        Assert.True(program.Ends())
     End Sub
 End Class

@@ -31,8 +31,7 @@ Public Class FormTests
                             Assert.False(form.bt_change.Enabled)
                         End Sub)
             program.WaitUntil(Function() Groups(Forms.QL_ban_hang.grv_menu_nhom).SequenceEqual({"Tất cả"}))
-            Dim company As String = program.Get(Function() Forms.Form1.tx_ms_company.Text)
-            Assert.Equal(1, Rows("select * from nhomhang where ms_company=@p0", company).Rows.Count)
+            Assert.Equal(1, Rows("select * from nhomhang where ms_company=@p0", Company(program)).Rows.Count)
         End Using
     End Sub
 
@@ -56,8 +55,7 @@ Public Class FormTests
                             Press(receipt.bt_in_don)
                             Assert.True(Forms.QL_ban_hang.Visible)
                         End Sub)
-            Dim company As String = program.Get(Function() Forms.Form1.tx_ms_company.Text)
-            Dim row As DataRow = Rows("select * from thuchi where ms_company=@p0 order by ms desc", company).Rows(0)
+            Dim row As DataRow = Rows("select * from thuchi where ms_company=@p0 order by ms desc", Company(program)).Rows(0)
             Assert.Equal(0, row("kind"))
             Assert.Equal(200000.0, row("thu_thanhtien"))
             Assert.Equal(0.0, row("chi_thanhtien"))

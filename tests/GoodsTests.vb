@@ -1,9 +1,5 @@
 ''' <summary>Menu items, recipes, ingredients, stock receipts and the stock alert.</summary>
 Public Class GoodsTests
-    Private Shared Function Company(program As ProgramUnderTest) As String
-        Return program.Get(Function() Forms.Form1.tx_ms_company.Text)
-    End Function
-
     Private Shared Function Row(grid As DataGridView, column As Integer, text As String) As Integer
         Return grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(column).Value) = text).Index
     End Function
@@ -113,8 +109,7 @@ Public Class GoodsTests
 
     <Fact>
     Public Sub IngredientsAreAddedWithTheirLossAndARecipeOrderTakesTheirStock()
-        Using program As ProgramUnderTest = LoggedIn()
-            DeclareRooms(program, {{0, 0}, {12, 0}, {18, 0}, {22, 0}, {23, 59}}, {60000, 60000, 60000, 60000})
+        Using program As ProgramUnderTest = WithRooms()
             AddIngredient(program, "Khoai tây", 5, 1000)
             Dim potato As DataRow = Rows("select * from nguyenlieu where ms_company=@p0", Company(program)).Rows(0)
             Assert.Equal("Gram", potato("dvt"))

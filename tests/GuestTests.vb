@@ -1,8 +1,7 @@
 ''' <summary>Menu QL khách hàng: guests with their VIP level and room, bookings and check-in.</summary>
 Public Class GuestTests
     Private Shared Function Shop() As ProgramUnderTest
-        Dim program As ProgramUnderTest = LoggedIn()
-        DeclareRooms(program, {{0, 0}, {12, 0}, {18, 0}, {22, 0}, {23, 59}}, {60000, 60000, 60000, 60000})
+        Dim program As ProgramUnderTest = WithRooms()
         ' Two VIP levels, so that a guest's level can be told from the first one.
         program.Run(Sub()
                         Forms.QL_ban_hang.mm_vip.PerformClick()
@@ -192,7 +191,7 @@ Public Class GuestTests
             program.Run(Sub() Book(Forms.Datphong, 5, DateTime.Now, DateTime.Now.AddHours(2), "50000"))
             program.Run(Sub() Press(Forms.Datphong.bt_nhanphong))
             program.WaitUntil(Function() Forms.QL_ban_hang.lbl_vi_tri_ban.Text = "5" AndAlso Forms.QL_ban_hang.gr_ds_khach.RowCount = 1)
-            Dim bill As DataRow = Rows("select * from bill1 where trangthai=1 and vt_ban=5 and ms_company=@p0", program.Get(Function() Forms.Form1.tx_ms_company.Text)).Rows(0)
+            Dim bill As DataRow = Rows("select * from bill1 where trangthai=1 and vt_ban=5 and ms_company=@p0", Company(program)).Rows(0)
             Assert.Equal(50000.0, bill("tien_tratruoc"))
             Assert.Equal(bill("ms"), Guest(phone)("ms_phong"))
             Assert.Equal(1, Rows("select status from datphong where sdtkh=@p0", phone).Rows(0)(0))

@@ -1,13 +1,5 @@
 ''' <summary>The print jobs, read back from the PDF that the printer stand-in makes of each page.</summary>
 Public Class PrintTests
-    Private Shared Function Shop() As ProgramUnderTest
-        Dim program As ProgramUnderTest = LoggedIn()
-        DeclareRooms(program, {{0, 0}, {12, 0}, {18, 0}, {22, 0}, {23, 59}}, {60000, 60000, 60000, 60000})
-        AddItem(program, "Bia Sài Gòn", 20000, 100)
-        AddItem(program, "Trái cây", 150000, 10)
-        Return program
-    End Function
-
     ''' <summary>Cài đặt > Khổ giấy in hóa đơn: the paper (0 K57, 1 A5, 2 K80) and, when named, the first printer.</summary>
     Private Shared Sub SetPrint(program As ProgramUnderTest, paper As Integer, Optional printer As String = Nothing)
         program.Run(Sub()
@@ -43,7 +35,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub TheBillPrintsOnK57WithTheHeaderTheLinesTheHourChargeTheTotalAndTheChange()
-        Using program As ProgramUnderTest = Shop()
+        Using program As ProgramUnderTest = WithRoomsAndMenu()
             Session(program)
             Dim account As String = program.Get(Function() Forms.Form1.tx_taikhoan.Text)
             Dim page As String = PrintedText(program, Sub() Press(Forms.QL_ban_hang.bt_xuat_phieu_in))
@@ -57,7 +49,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub OnK80TheBillHasItsPriceColumnAndOnA5ThePreviewPrintsIt()
-        Using program As ProgramUnderTest = Shop()
+        Using program As ProgramUnderTest = WithRoomsAndMenu()
             SetPrint(program, 2)
             Session(program)
             Dim page As String = PrintedText(program, Sub() Press(Forms.QL_ban_hang.bt_tong_tien))
@@ -77,7 +69,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub SetPrintListsThePrintersAndTheBillGoesToTheNamedOneOrToTheDefault()
-        Using program As ProgramUnderTest = Shop()
+        Using program As ProgramUnderTest = WithRoomsAndMenu()
             program.Run(Sub()
                             Forms.QL_ban_hang.mm_print.PerformClick()
                             Assert.Contains("PDF", Forms.Set_print.cb_print1.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
@@ -90,8 +82,7 @@ Public Class PrintTests
             PrintedPdf(program, Sub() Press(Forms.QL_ban_hang.bt_tong_tien))
             Assert.Equal(byDefault + 1, CompletedJobs("PDF"))
             SetPrint(program, 0, "PDF2")
-            Dim company As String = program.Get(Function() Forms.Form1.tx_ms_company.Text)
-            Assert.Equal("PDF2", Scalar("select print1 from set_print where ms_company=@p0", company))
+            Assert.Equal("PDF2", Scalar("select print1 from set_print where ms_company=@p0", Company(program)))
             PrintedPdf(program, Sub() Press(Forms.QL_ban_hang.bt_xuat_phieu_in))
             Assert.Equal(named + 1, CompletedJobs("PDF2"))
             Assert.Equal(byDefault + 1, CompletedJobs("PDF"))
@@ -111,8 +102,7 @@ Public Class PrintTests
             Thread.Sleep(1500)
             Dim pdf As String = PrintedPdf(program, Sub() Press(Forms.pr_phieu_chi.bt_in_don))
             program.Run(Sub() Assert.True(Forms.QL_ban_hang.Visible))
-            Dim company As String = program.Get(Function() Forms.Form1.tx_ms_company.Text)
-            Dim row As DataRow = Rows("select * from thuchi where ms_company=@p0", company).Rows(0)
+            Dim row As DataRow = Rows("select * from thuchi where ms_company=@p0", Company(program)).Rows(0)
             Assert.Equal(1, row("kind"))
             Assert.Equal(1500000.0, row("chi_thanhtien"))
             Assert.Equal(-1500000.0, row("ton"))

@@ -34,12 +34,10 @@ Friend NotInheritable Class ProgramUnderTest
         Global.Phan_mem_ban_ao_quan.My.MyProject.Application.Run(New String() {})
     End Sub
 
-    ''' <summary>True while the program's message loop runs.</summary>
-    Public ReadOnly Property Running As Boolean
-        Get
-            Return ui.IsAlive
-        End Get
-    End Property
+    ''' <summary>Waits for the program's message loop to end; True when it has.</summary>
+    Public Function Ends(Optional seconds As Integer = 10) As Boolean
+        Return ui.Join(TimeSpan.FromSeconds(seconds))
+    End Function
 
     ''' <summary>Queues the answers that the next message boxes get; others get their first button.</summary>
     Public Sub Answer(ParamArray results() As DialogResult)

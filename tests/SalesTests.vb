@@ -34,30 +34,18 @@ Public Class SalesTests
                     End Sub)
     End Sub
 
-    Private Shared Function Stock(name As String) As Double
-        Return CDbl(Scalar("select soluong from hang where name=@p0 and ms_company=@p1", name, CompanyOf()))
+    Private Shared Function Stock(program As ProgramUnderTest, name As String) As Double
+        Return CDbl(Scalar("select soluong from hang where name=@p0 and ms_company=@p1", name, Company(program)))
     End Function
-
-    Private Shared Function CompanyOf() As Object
-        Return lastCompany
-    End Function
-
-    Private Shared lastCompany As Object
 
     Private Shared Function Bill(program As ProgramUnderTest) As DataRow
         Dim ms As String = program.Get(Function() Forms.QL_ban_hang.lbl_ms_ban_chon.Text)
         Return Rows("select * from bill1 where ms=@p0", ms).Rows(0)
     End Function
 
-    Private Shared Function Opened() As ProgramUnderTest
-        Dim program As ProgramUnderTest = OpenShop()
-        lastCompany = program.Get(Function() Forms.Form1.tx_ms_company.Text)
-        Return program
-    End Function
-
     <Fact>
     Public Sub SelectingARoomShowsItsOpenBillAndAnEmptyRoomShowsNothing()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_03"), "Bia Sài Gòn", "Trái cây")
             program.Run(Sub()
                             Dim main As QL_ban_hang = Forms.QL_ban_hang
@@ -83,7 +71,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub StartingASessionOpensABillForTheRoomAndLightsItUp()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_07"))
             Dim row As DataRow = Bill(program)
             Assert.Equal(1, row("trangthai"))
@@ -99,7 +87,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub OrderingAddsABillLineTakesStockAndRefusesAnItemAlreadyOnTheBill()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_02"), "Bia Sài Gòn")
             program.Run(Sub()
                             Dim main As QL_ban_hang = Forms.QL_ban_hang
@@ -108,8 +96,8 @@ Public Class SalesTests
                             Assert.Equal({"Bia Sài Gòn 20,000 x1 = 20,000", "Trái cây 150,000 x1 = 150,000"}, Lines(main))
                         End Sub)
             Assert.True(program.Shown("Đã có trong danh sách gọi"))
-            Assert.Equal(99, Stock("Bia Sài Gòn"))
-            Assert.Equal(9, Stock("Trái cây"))
+            Assert.Equal(99, Stock(program, "Bia Sài Gòn"))
+            Assert.Equal(9, Stock(program, "Trái cây"))
             Assert.Equal(2, Rows("select * from bill_detail1 where ms_ban=@p0", Bill(program)("ms")).Rows.Count)
         End Using
     End Sub
@@ -131,7 +119,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub QuantitiesAreSetRaisedLoweredAndRemovedWithTheStock()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_04"), "Bia Sài Gòn", "Trái cây")
             program.Run(Sub()
                             Dim main As QL_ban_hang = Forms.QL_ban_hang
@@ -148,7 +136,7 @@ Public Class SalesTests
                             Assert.Equal("Bia Sài Gòn 20,000 x4 = 80,000", Lines(main)(0))
                             Assert.Equal("230,000", main.tx_tong_tien.Text)
                         End Sub)
-            Assert.Equal(96, Stock("Bia Sài Gòn"))
+            Assert.Equal(96, Stock(program, "Bia Sài Gòn"))
             ' The keypad: 1 then 2 and "Đặt" sets twelve.
             program.Run(Sub()
                             Dim main As QL_ban_hang = Forms.QL_ban_hang
@@ -162,14 +150,14 @@ Public Class SalesTests
                             Press(main.bt_remove_mon_bill)
                             Assert.Equal({"Bia Sài Gòn 20,000 x12 = 240,000"}, Lines(main))
                         End Sub)
-            Assert.Equal(88, Stock("Bia Sài Gòn"))
-            Assert.Equal(10, Stock("Trái cây"))
+            Assert.Equal(88, Stock(program, "Bia Sài Gòn"))
+            Assert.Equal(10, Stock(program, "Trái cây"))
         End Using
     End Sub
 
     <Fact>
     Public Sub ChangingALineUnitPriceChangesItsTotal()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_06"), "Bia Sài Gòn", "Trái cây")
             program.Run(Sub()
                             Dim main As QL_ban_hang = Forms.QL_ban_hang
@@ -222,7 +210,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub APromotionTakesItsPercentOffTheHourChargeAndAPrepaymentAndTheAmountGivenGiveTheChange()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             program.Run(Sub()
                             Forms.QL_ban_hang.mm_khuyenmai.PerformClick()
                             Dim promotion As Khuyenmai = Forms.Khuyenmai
@@ -259,7 +247,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub TheBanknoteButtonsGiveTheChangeAndInBillClosesTheRoom()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             Dim room As Button = Forms_(program, "bt_ban_11")
             StartSession(program, room, "Trái cây", "Bia Sài Gòn")
             program.Run(Sub()
@@ -282,7 +270,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub TheProvisionalBillIsSavedAndPrintedAndContinuingReopensTheSession()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_12"), "Bia Sài Gòn")
             program.Run(Sub()
                             Press(Forms.QL_ban_hang.bt_tong_tien)
@@ -301,7 +289,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub XuatBillClosesTheSessionAndTheDaysBillListShowsItWithItsTotal()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_13"), "Bia Sài Gòn", "Trái cây")
             program.Run(Sub() Press(Forms.QL_ban_hang.bt_xuat_phieu_in))
             Dim ms As Object = Bill(program)("ms")
@@ -323,7 +311,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub CancellingARoomKeepsTheBillAsCancelledAndReturnsTheStock()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_14"), "Bia Sài Gòn", "Trái cây")
             Dim ms As Object = Bill(program)("ms")
             program.Run(Sub() Press(Forms.QL_ban_hang.bt_huyban))
@@ -331,15 +319,15 @@ Public Class SalesTests
             Assert.Equal(0, row("trangthai"))
             Assert.Equal(2, row("billhuy"))
             Assert.Equal(0, Rows("select * from bill_detail1 where ms_ban=@p0", ms).Rows.Count)
-            Assert.Equal(100, Stock("Bia Sài Gòn"))
-            Assert.Equal(10, Stock("Trái cây"))
+            Assert.Equal(100, Stock(program, "Bia Sài Gòn"))
+            Assert.Equal(10, Stock(program, "Trái cây"))
             program.Run(Sub() Assert.True(Forms.QL_ban_hang.bt_batdau.Enabled))
         End Using
     End Sub
 
     <Fact>
     Public Sub MovingMergingAndSplittingRooms()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             StartSession(program, Forms_(program, "bt_ban_15"), "Bia Sài Gòn")
             ' Move room 15 to room 16.
             program.Run(Sub()
@@ -391,7 +379,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub ReopeningTheLastClosedRoomAndDecreasingKeepsTheHistory()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             Dim room As Button = Forms_(program, "bt_ban_19")
             StartSession(program, room, "Bia Sài Gòn")
             program.Run(Sub()
@@ -422,14 +410,14 @@ Public Class SalesTests
             Assert.Equal("Bia Sài Gòn", history("mon"))
             Assert.Equal(1.0, history("soluong"))
             Assert.Equal(20000.0, history("tonggia"))
-            Assert.Equal(98, Stock("Bia Sài Gòn"))
+            Assert.Equal(98, Stock(program, "Bia Sài Gòn"))
         End Using
     End Sub
 
     <Fact>
     Public Sub AtTheNextStartRoomsWithAnOpenBillLightUpAgain()
         Dim account As String
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             account = program.Get(Function() Forms.Form1.tx_taikhoan.Text)
             StartSession(program, Forms_(program, "bt_ban_21"), "Bia Sài Gòn")
             StartSession(program, Forms_(program, "bt_ban_22"))
@@ -454,7 +442,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub TheHourChargeOfAnOpenRoomStaysRightAfterTheLedgerReloads()
-        Using program As ProgramUnderTest = Opened()
+        Using program As ProgramUnderTest = OpenShop()
             Dim room As Button = Forms_(program, "bt_ban_23")
             StartSession(program, room)
             RunFor(program, room, 60)

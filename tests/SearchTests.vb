@@ -18,14 +18,6 @@ Public Class SearchTests
         Execute("update bill1 set batdau=@p0, ketthuc=@p0 where ms=@p1", at, bill)
     End Sub
 
-    Private Shared Function Shop() As ProgramUnderTest
-        Dim program As ProgramUnderTest = LoggedIn()
-        DeclareRooms(program, {{0, 0}, {12, 0}, {18, 0}, {22, 0}, {23, 59}}, {60000, 60000, 60000, 60000})
-        AddItem(program, "Bia Sài Gòn", 20000, 100)
-        AddItem(program, "Trái cây", 150000, 10)
-        Return program
-    End Function
-
     ''' <summary>The bill numbers and the total row that the main window's "Danh sách Bill" shows.</summary>
     Private Shared Function BillList(program As ProgramUnderTest) As List(Of String)
         Return program.Get(Function() Forms.QL_ban_hang.grv_bill.Rows.Cast(Of DataGridViewRow)().
@@ -34,7 +26,7 @@ Public Class SearchTests
 
     <Fact>
     Public Sub BillsAreFoundWithinTheHoursOfTheRangeInTheirThreeKindsWithTheirTotal()
-        Using program As ProgramUnderTest = Shop()
+        Using program As ProgramUnderTest = WithRoomsAndMenu()
             Dim today As DateTime = DateTime.Today
             Dim first As String = ClosedBill(program, "bt_ban_01", "Bia Sài Gòn")
             Dim before As String = ClosedBill(program, "bt_ban_02", "Bia Sài Gòn")
@@ -91,7 +83,7 @@ Public Class SearchTests
 
     <Fact>
     Public Sub SoldItemsAreSummedPerItemAndTheRemovedOnesKeptUntilDeletedAndTheReportPrints()
-        Using program As ProgramUnderTest = Shop()
+        Using program As ProgramUnderTest = WithRoomsAndMenu()
             Dim today As DateTime = DateTime.Today
             StartedAt(ClosedBill(program, "bt_ban_01", "Bia Sài Gòn", "Trái cây"), today.AddHours(10))
             StartedAt(ClosedBill(program, "bt_ban_02", "Bia Sài Gòn"), today.AddHours(11))
@@ -146,8 +138,7 @@ Public Class SearchTests
                             Forms.Search_mon.bt_delete_moncancel.Visible = True
                             Press(Forms.Search_mon.bt_delete_moncancel)
                         End Sub)
-            Dim company As String = program.Get(Function() Forms.Form1.tx_ms_company.Text)
-            Assert.Equal(0, Rows("select * from mon_delete where ms_company=@p0", company).Rows.Count)
+            Assert.Equal(0, Rows("select * from mon_delete where ms_company=@p0", Company(program)).Rows.Count)
         End Using
     End Sub
 
@@ -172,8 +163,7 @@ Public Class SearchTests
             voucher(True, "500000")
             voucher(False, "120000")
             voucher(True, "80000")
-            Dim company As String = program.Get(Function() Forms.Form1.tx_ms_company.Text)
-            Dim yesterday As Object = Rows("select ms from thuchi where ms_company=@p0 order by ms", company).Rows(0)(0)
+            Dim yesterday As Object = Rows("select ms from thuchi where ms_company=@p0 order by ms", Company(program)).Rows(0)(0)
             Execute("update thuchi set thoigian=@p0 where ms=@p1", DateTime.Today.AddDays(-1).AddHours(20), yesterday)
             Dim search As Action(Of Boolean) = Sub(onlyReceipts)
                                                    program.Run(Sub()

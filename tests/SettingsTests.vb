@@ -1,12 +1,7 @@
 ''' <summary>Menu Cài đặt, the accounts, the end of a shift and the help menu.</summary>
 Public Class SettingsTests
-    Private Shared Function Company(program As ProgramUnderTest) As String
-        Return program.Get(Function() Forms.Form1.tx_ms_company.Text)
-    End Function
-
     Private Shared Function Shop() As ProgramUnderTest
-        Dim program As ProgramUnderTest = LoggedIn()
-        DeclareRooms(program, {{0, 0}, {12, 0}, {18, 0}, {22, 0}, {23, 59}}, {60000, 60000, 60000, 60000})
+        Dim program As ProgramUnderTest = WithRooms()
         AddItem(program, "Bia Sài Gòn", 20000, 100)
         Return program
     End Function
@@ -297,11 +292,7 @@ Public Class SettingsTests
                             Forms.QL_ban_hang.mm_thoat.PerformClick()
                         End Sub)
             program.Run(Sub() Press(Forms.Ketthucca.bt_save_login))
-            Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
-            While program.Running AndAlso DateTime.Now < deadline
-                Thread.Sleep(50)
-            End While
-            Assert.False(program.Running)
+            Assert.True(program.Ends())
             Dim row As DataRow = Rows("select * from thuchi where ms_nv=@p0 order by ms desc", login).Rows(0)
             Assert.Equal(0, row("kind"))
             Assert.Equal(total, row("thu_thanhtien"))

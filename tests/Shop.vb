@@ -15,6 +15,26 @@ Friend Module Shop
         grid.GetType().GetMethod(If(twice, "OnMouseDoubleClick", "OnMouseClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {args})
     End Sub
 
+    ''' <summary>Logs in to a new karaoke whose 60 rooms are of one type at 60,000 an hour all day.</summary>
+    Friend Function WithRooms() As ProgramUnderTest
+        Dim program As ProgramUnderTest = LoggedIn()
+        DeclareRooms(program, {{0, 0}, {12, 0}, {18, 0}, {22, 0}, {23, 59}}, {60000, 60000, 60000, 60000})
+        Return program
+    End Function
+
+    ''' <summary>A karaoke with its rooms and two menu items: beer at 20,000 (100 in stock) and fruit at 150,000 (10).</summary>
+    Friend Function WithRoomsAndMenu() As ProgramUnderTest
+        Dim program As ProgramUnderTest = WithRooms()
+        AddItem(program, "Bia Sài Gòn", 20000, 100)
+        AddItem(program, "Trái cây", 150000, 10)
+        Return program
+    End Function
+
+    ''' <summary>The logged-in company's key.</summary>
+    Friend Function Company(program As ProgramUnderTest) As String
+        Return program.Get(Function() Forms.Form1.tx_ms_company.Text)
+    End Function
+
     ''' <summary>
     ''' Cài đặt > Loại phòng và đơn giá: a room type with five time points (hour, minute) and four
     ''' prices per hour; then Khai báo phòng: the 60 rooms of the chain, all of that type.
