@@ -140,14 +140,14 @@ Partial Public Class QL_ban_hang
     Private Sub mm_hdsd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mm_hdsd.Click
         Process.Start("http://www.teldeza.example/huong-dan-su-dung-phan-mem-quan-ly-khach-san-va-chuoi-khach-san-hotel-va-chuoi-hotel-teldeza-hotel-keyw-keyn-12")
     End Sub
+    Private Sub lbl_vi_tri_ban_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_vi_tri_ban.TextChanged
+        vitri = Val(lbl_vi_tri_ban.Text)
+    End Sub
 
     ''' <summary>
     ''' Each table button sets vitri and the label to the same number before load_ban_chon runs.
     ''' Keep both in step when adding or renumbering tables.
     ''' </summary>
-    Private Sub lbl_vi_tri_ban_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_vi_tri_ban.TextChanged
-        vitri = Val(lbl_vi_tri_ban.Text)
-    End Sub
     Private Sub bt_ban_01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_ban_01.Click
         vitri = 1
         lbl_vi_tri_ban.Text = "1"

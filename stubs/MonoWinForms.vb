@@ -6,8 +6,16 @@
 '   there. The program writes the last record of its lists and every total row into that row.
 ' - Setting ListControl.ValueMember raises SelectedValueChanged; Mono's setter does not. The
 '   program loads a list when a combo box bound to a table gets its value member.
+' - Setting the DisplayMember of a list bound to data raises SelectedValueChanged once the items
+'   show the new member, as the .NET Framework does when it refills the items; Mono's does not. The
+'   program tests the combo box's Text ("Tất cả") in that handler.
 ' - ListControl.SelectedValue finds the item whose value equals the one given once converted to
 '   the type of the values (a number given as text finds that number); Mono's compares as given.
+' - A cell of a DataGridView draws its text on one line, clipped to the cell, as the .NET Framework
+'   does for cells that do not wrap; Mono's draws it with TextFormatFlags.TextBoxControl, which on
+'   Mono draws nothing when the line is taller than the cell (the bold total rows of a list).
+' - An address (http or https) started through the shell goes to xdg-open, which hands it to the
+'   browser as Windows does; Mono's Process.Start throws "Cannot find the specified file" for it.
 ' - A page is drawn in hundredths of an inch, as PrintPageEventArgs.PageBounds says; Mono's printer
 '   graphics take a unit as a point, so every page came out larger by 100/72.
 Namespace My
@@ -33,7 +41,12 @@ Friend Module MonoWinForms
         patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "ValueMember"),
                       prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ValueMemberPrefix)),
                       postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ValueMemberPostfix)))
+        patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "DisplayMember"),
+                      prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DisplayMemberPrefix)),
+                      postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DisplayMemberPostfix)))
+        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(DataGridViewTextBoxCell), "Paint"), transpiler:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(CellTextTranspiler)))
         patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "SelectedValue"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(SelectedValuePrefix)))
+        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Process), "Start", Type.EmptyTypes), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ProcessStartPrefix)))
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Printing.PrintDocument), "OnPrintPage"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(PrintPagePrefix)))
     End Sub
 
@@ -65,6 +78,25 @@ Friend Module MonoWinForms
         If __instance.ValueMember <> __state Then selectedValueChanged.Invoke(__instance, {EventArgs.Empty})
     End Sub
 
+    Friend Sub DisplayMemberPrefix(__instance As ListControl, ByRef __state As String)
+        __state = __instance.DisplayMember
+    End Sub
+
+    Friend Sub DisplayMemberPostfix(__instance As ListControl, __state As String)
+        If __instance.DisplayMember <> __state AndAlso __instance.DataSource IsNot Nothing Then selectedValueChanged.Invoke(__instance, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The text of a cell is drawn with SingleLine in place of TextBoxControl.</summary>
+    Friend Function CellTextTranspiler(instructions As IEnumerable(Of HarmonyLib.CodeInstruction)) As IEnumerable(Of HarmonyLib.CodeInstruction)
+        Dim code As List(Of HarmonyLib.CodeInstruction) = instructions.ToList()
+        For Each instruction As HarmonyLib.CodeInstruction In code
+            If instruction.opcode = Reflection.Emit.OpCodes.Ldc_I4 AndAlso CInt(instruction.operand) = (TextFormatFlags.EndEllipsis Or TextFormatFlags.TextBoxControl) Then
+                instruction.operand = CInt(TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine)
+            End If
+        Next
+        Return code
+    End Function
+
     Friend Sub SelectedValuePrefix(__instance As ListControl, ByRef value As Object)
         If value Is Nothing OrElse __instance.DataSource Is Nothing OrElse __instance.ValueMember = "" OrElse __instance.BindingContext Is Nothing Then Return
         For Each item As Object In CType(__instance.BindingContext(__instance.DataSource), CurrencyManager).List
@@ -76,6 +108,15 @@ Friend Module MonoWinForms
                 Return
             End If
         Next
+    End Sub
+
+    Friend Sub ProcessStartPrefix(__instance As Process)
+        Dim start As ProcessStartInfo = __instance.StartInfo
+        If start.UseShellExecute AndAlso (start.FileName.StartsWith("http://") OrElse start.FileName.StartsWith("https://")) Then
+            start.Arguments = """" & start.FileName & """"
+            start.FileName = "xdg-open"
+            start.UseShellExecute = False
+        End If
     End Sub
 
     Friend Sub PrintPagePrefix(e As Printing.PrintPageEventArgs)

@@ -1,13 +1,18 @@
 # Starts the stand-ins that the program needs on this machine; sourced by tests/run and
-# stubs/start-program. A display (Xvfb) unless one is set, the printer (CUPS with the cups-pdf
-# driver as the default printer: each printed page lands as a PDF in ~/PDF), and the SQL Server
-# stand-in (stubs/SqlServerStandIn) on 127.0.0.1:1433. A second printer PDF2 prints the same way.
+# stubs/start-program. Windows' default font (stubs/fonts.conf) and a display (Xvfb) unless one
+# is set, the printer (CUPS with the cups-pdf driver as the default printer: each printed page
+# lands as a PDF in ~/PDF), and the SQL Server stand-in (stubs/SqlServerStandIn) on
+# 127.0.0.1:1433. A second printer PDF2 prints the same way.
 
 start_display() {
+    # Windows' default font, as stubs/fonts.conf says.
+    export FONTCONFIG_FILE="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/fonts.conf"
     if [ -z "${DISPLAY:-}" ]; then
         Xvfb :99 -screen 0 1400x900x24 >/dev/null 2>&1 &
         export DISPLAY=:99
         sleep 1
+        # A desktop's window manager: it maximizes the main window, as Windows does.
+        openbox >/dev/null 2>&1 &
     fi
 }
 

@@ -163,19 +163,19 @@ Public Class GoodsTests
     Public Sub AStockReceiptRaisesStockNetOfLossPrintsAndItsCancelTakesItBack()
         Using program As ProgramUnderTest = LoggedIn()
             AddIngredient(program, "Cà chua", 0, 100, "Tất cả")
-            AddIngredient(program, "Hành", 10, 100, "Tất cả")
+            AddIngredient(program, "Hành", 10, 100)
             AddItem(program, "Bia Sài Gòn", 20000, 50)
+            ' The list opens with the ingredients of every group.
             program.Run(Sub()
                             Forms.QL_ban_hang.mm_nhapkho_nl.PerformClick()
                             Dim form As Nhap_kho_nl = Forms.Nhap_kho_nl
-                            Press(form.bt_tim)
                             For Each name As String In {"Cà chua", "Hành"}
                                 ClickRow(form.grv_hang, Row(form.grv_hang, 1, name), twice:=True)
                                 ClickRow(form.grv_bill, Row(form.grv_bill, 2, name))
                                 form.tx_sl_them.Text = "40"
                                 Press(form.bt_dat_sl)
                             Next
-                            form.tx_name.Text = "Chợ đầu mối"
+                            form.tx_name.Text = "Chợ Bến Thành"
                             Press(form.bt_creat_bill)
                         End Sub)
             Dim receipt As DataRow = Rows("select * from nhap where ms_company=@p0", Company(program)).Rows(0)
@@ -184,7 +184,7 @@ Public Class GoodsTests
             Assert.Equal(140.0, Scalar("select soluong from nguyenlieu where name=@p0 and ms_company=@p1", "Cà chua", Company(program)))
             Assert.Equal(90 + 36.0, Scalar("select soluong from nguyenlieu where name=@p0 and ms_company=@p1", "Hành", Company(program)))
             Dim page As String = PrintedText(program, Sub() Press(Forms.Nhap_kho_nl.bt_print_xuat_kho))
-            For Each expected As String In {"Cà chua", "Hành", "4,000", "8,000", "Chợ đầu mối"}
+            For Each expected As String In {"Cà chua", "Hành", "4,000", "8,000", "Chợ Bến Thành"}
                 Assert.Contains(expected, page)
             Next
             ' Reopened from the list of receipts and cancelled, it takes the stock back out.

@@ -39,10 +39,10 @@ Public Class PrintTests
             Session(program)
             Dim account As String = program.Get(Function() Forms.Form1.tx_taikhoan.Text)
             Dim page As String = PrintedText(program, Sub() Press(Forms.QL_ban_hang.bt_xuat_phieu_in))
-            For Each expected As String In {"Karaoke " & account, "12 Trần Phú", "PHIẾU THANH TOÁN", "Phòng 03", "Bia Sài Gòn", "40,000", "Trái cây", "150,000", "Tiền giờ", "60,000 x 1giờ0", "Tổng", "250,000 VNĐ", "Khách đưa", "500,000 VNĐ", "Thối lại"}
+            For Each expected As String In {"Karaoke " & account, "12 Trần Phú", "PHIẾU THANH TOÁN", "Phòng 03", "Bia Sài Gòn", "40,000", "Trái cây", "150,000", "Tiền giờ", "60,000 x 1giờ0", "Tổng", "250,000 VN", "Khách", "500,000 VN", "Thối lại"}
                 Assert.Contains(expected, page)
             Next
-            Assert.Matches("Thối lại\s+250,000 VNĐ", page)
+            Assert.Matches("Thối lại\s+250,000 VN", page)
             Assert.DoesNotContain("Giá ", page)
         End Using
     End Sub
@@ -61,7 +61,7 @@ Public Class PrintTests
             program.Run(Sub() Press(Forms.QL_ban_hang.bt_xuat_phieu_in))
             program.Run(Sub() Assert.True(Forms.pr_hoa_don.Visible))
             page = PrintedText(program, Sub() Press(Forms.pr_hoa_don.bt_in_don))
-            For Each expected As String In {"PHIẾU THANH TOÁN", "Bia Sài Gòn", "40,000", "Trái cây", "150,000", "Tổng tiền thanh toán", "250,000 VNĐ"}
+            For Each expected As String In {"PHIẾU THANH TOÁN", "Bia Sài Gòn", "40,000", "Trái cây", "150,000", "Tổng tiền thanh toán", "250,000 VN"}
                 Assert.Contains(expected, page)
             Next
         End Using

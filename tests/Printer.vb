@@ -35,7 +35,10 @@ Friend Module Printer
         End Using
     End Function
 
-    ''' <summary>The text of a printed page, lines as laid out.</summary>
+    ''' <summary>
+    ''' The text of a printed page, lines as laid out. Đ, đ and ă drawn in Liberation Sans (which
+    ''' stands in for Arial) reach the PDF as glyphs without text, so they are missing here.
+    ''' </summary>
     Friend Function PrintedText(program As ProgramUnderTest, action As Action) As String
         Return Run("pdftotext", "-layout """ & PrintedPdf(program, action) & """ -")
     End Function

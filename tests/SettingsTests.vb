@@ -336,4 +336,30 @@ Public Class SettingsTests
             Execute("update upversion set version=@p0, loadsetup=@p1 where kindfor=0", "1.6.0.2", "")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TheHelpPagesGoToTheBrowserAndTheProgramGoesOn()
+        ' A browser opener of the test's own, first on the PATH, writes down the addresses it gets.
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())
+        IO.Directory.CreateDirectory(folder)
+        Dim opened As String = IO.Path.Combine(folder, "opened")
+        IO.File.WriteAllText(IO.Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & opened & "'" & vbLf)
+        Printer.Run("chmod", "+x " & IO.Path.Combine(folder, "xdg-open"))
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & path)
+        Try
+            Using program As ProgramUnderTest = LoggedIn()
+                program.Run(Sub() Forms.QL_ban_hang.mm_hdsd.PerformClick())
+                program.Run(Sub() Forms.QL_ban_hang.mm_manufacture.PerformClick())
+                program.WaitUntil(Function() IO.File.Exists(opened) AndAlso IO.File.ReadAllLines(opened).Length = 2)
+                Assert.Equal({"http://www.teldeza.example/huong-dan-su-dung-phan-mem-quan-ly-khach-san-va-chuoi-khach-san-hotel-va-chuoi-hotel-teldeza-hotel-keyw-keyn-12",
+                              "http://www.teldeza.example"}, IO.File.ReadAllLines(opened))
+                ' The main window goes on answering its menus.
+                program.Run(Sub() Forms.QL_ban_hang.mm_limit.PerformClick())
+                Assert.True(program.Shown("Hạn sử dụng !"))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+    End Sub
 End Class
