@@ -566,8 +566,8 @@ Public Class Nhap_kho_nl
                 If lenh > 0 Then
                     For i = 0 To grv_bill.Rows.Count - 2 Step 1
                         tong1 = Format(grv_bill.Rows(i).Cells(5).Value, "")
-                        ' In this step the table is picked from cell 8. A waste percentage other
-                        ' than 0 or empty routes the row to nguyenlieu; anything else goes to
+                        ' The table is picked from cell 7 (CT), as creat_bill does: an ingredient
+                        ' row holds an empty CT and goes to nguyenlieu; a menu item's "0" goes to
                         ' hang.
                         If grv_bill.Rows(i).Cells(7).Value.ToString <> "0" Then
                             sothuc2 = Format(grv_bill.Rows(i).Cells(8).Value, "")

@@ -9,7 +9,6 @@ Partial Class Show_thuchi
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Show_thuchi))
         Me.SuspendLayout()
-        Me.Label16.Text = "Tồn quỹ:"
         Me.tx_name.ReadOnly = True
         Me.tx_diachi.ReadOnly = True
         Me.tx_dt.ReadOnly = True

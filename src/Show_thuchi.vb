@@ -29,7 +29,6 @@ Public Class Show_thuchi
                 tx_diachi.Text = row("diachi_khach").ToString
                 tx_dt.Text = row("sdt_khach").ToString
                 tx_diengiai.Text = row("diengiai").ToString
-                TextBox6.Text = Format(row("ton"), "#,0")
                 Label13.Text = Format(thoigian, "HH:mm") & " Ngày"
                 lbl_ngay.Text = thoigian.Day
                 lbl_thang.Text = thoigian.Month

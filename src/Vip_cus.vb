@@ -9,9 +9,8 @@ Public Class Vip_cus
 
     Private Sub Load_vip()
         Dim sqlCnn As New SqlClient.SqlConnection(sqlconec)
-        Dim sqlAdap As New SqlClient.SqlDataAdapter("Select ms,ma,giam from vip where ms_company=@ms_company and ms_chuoi=@ms_chuoi", sqlCnn)
+        Dim sqlAdap As New SqlClient.SqlDataAdapter("Select ms,ma,giam from vip where ms_company=@ms_company", sqlCnn)
         sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
-        sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", Form1.tx_ms_chuoi.Text)
         Dim dt As New DataTable
         grv_vip.Rows.Clear()
         Try

@@ -143,7 +143,7 @@ GO
 CREATE TABLE bill (
     ms int IDENTITY(1,1) PRIMARY KEY,
     ms_khach int,
-    ms_vip int,
+    ms_vip nvarchar(50),
     name_khach nvarchar(200),
     tongtien float DEFAULT 0,
     tra float DEFAULT 0,

@@ -74,7 +74,6 @@ Public Class FormTests
                             Assert.Equal("0905111222", shown.tx_dt.Text)
                             Assert.Equal("Đặt cọc tiệc", shown.tx_diengiai.Text)
                             Assert.Equal("200,000", shown.tx_tien.Text)
-                            Assert.Equal("170,000", shown.TextBox6.Text)
                             Assert.Equal(Forms.Form1.tx_name_login.Text, shown.Label22.Text)
                             Assert.True(shown.tx_tien.ReadOnly)
                             Assert.False(shown.bt_save_close.Visible)
