@@ -350,8 +350,9 @@ Public Class SettingsTests
         Try
             Using program As ProgramUnderTest = LoggedIn()
                 program.Run(Sub() Forms.QL_ban_hang.mm_hdsd.PerformClick())
+                program.WaitUntil(Function() IO.File.Exists(opened))
                 program.Run(Sub() Forms.QL_ban_hang.mm_manufacture.PerformClick())
-                program.WaitUntil(Function() IO.File.Exists(opened) AndAlso IO.File.ReadAllLines(opened).Length = 2)
+                program.WaitUntil(Function() IO.File.ReadAllLines(opened).Length = 2)
                 Assert.Equal({"http://www.teldeza.example/huong-dan-su-dung-phan-mem-quan-ly-khach-san-va-chuoi-khach-san-hotel-va-chuoi-hotel-teldeza-hotel-keyw-keyn-12",
                               "http://www.teldeza.example"}, IO.File.ReadAllLines(opened))
                 ' The main window goes on answering its menus.
