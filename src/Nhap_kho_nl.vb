@@ -526,7 +526,7 @@ Public Class Nhap_kho_nl
                 bt_change_bill.Enabled = False
                 bt_remove_bill.Enabled = False
                 bt_print_xuat_kho.Enabled = False
-                Load_hang()
+                If cb_kind_nl.SelectedIndex = 0 Then Load_nl() Else Load_hang()
                 QL_ban_hang.ti_load_nhapkho.Start()
             Else
                 MessageBox.Show("Hủy phiếu nhập hàng thất bại!")

@@ -11,9 +11,11 @@
 '   program tests the combo box's Text ("Tất cả") in that handler.
 ' - ListControl.SelectedValue finds the item whose value equals the one given once converted to
 '   the type of the values (a number given as text finds that number); Mono's compares as given.
-' - A cell of a DataGridView draws its text on one line, clipped to the cell, as the .NET Framework
-'   does for cells that do not wrap; Mono's draws it with TextFormatFlags.TextBoxControl, which on
-'   Mono draws nothing when the line is taller than the cell (the bold total rows of a list).
+' - Text drawn with TextFormatFlags.TextBoxControl (a button's label, a grid cell's text) shows a
+'   line taller than its box, clipped, as the .NET Framework draws it; Mono turns that flag into
+'   StringFormatFlags.LineLimit and draws nothing (the login button, the bold total rows of a list).
+' - A letter typed into a message box that names none of its buttons does nothing, as on Windows;
+'   Mono's reads a third button for "i" and ends the program when the box has fewer.
 ' - An address (http or https) started through the shell goes to xdg-open, which hands it to the
 '   browser as Windows does; Mono's Process.Start throws "Cannot find the specified file" for it.
 ' - A page is drawn in hundredths of an inch, as PrintPageEventArgs.PageBounds says; Mono's printer
@@ -30,6 +32,7 @@ Friend Module MonoWinForms
     Private installed As Boolean
     Private ReadOnly stored As Reflection.FieldInfo = GetType(DataGridViewCell).GetField("valuex", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
     Private ReadOnly gridOfRows As Reflection.PropertyInfo = GetType(DataGridViewRowCollection).GetProperty("DataGridView", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    Private ReadOnly boxButtons As Reflection.FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", Reflection.BindingFlags.NonPublic).GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
     Private ReadOnly selectedValueChanged As Reflection.MethodInfo = GetType(ListControl).GetMethod("OnSelectedValueChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
     Friend Sub Install()
@@ -44,7 +47,8 @@ Friend Module MonoWinForms
         patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "DisplayMember"),
                       prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DisplayMemberPrefix)),
                       postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DisplayMemberPostfix)))
-        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(DataGridViewTextBoxCell), "Paint"), transpiler:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(CellTextTranspiler)))
+        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(TextRenderer), "FlagsToStringFormat"), postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(StringFormatPostfix)))
+        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(MessageBox).GetNestedType("MessageBoxForm", Reflection.BindingFlags.NonPublic), "ProcessDialogChar"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DialogCharPrefix)))
         patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "SelectedValue"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(SelectedValuePrefix)))
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Process), "Start", Type.EmptyTypes), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ProcessStartPrefix)))
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Printing.PrintDocument), "OnPrintPage"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(PrintPagePrefix)))
@@ -86,15 +90,13 @@ Friend Module MonoWinForms
         If __instance.DisplayMember <> __state AndAlso __instance.DataSource IsNot Nothing Then selectedValueChanged.Invoke(__instance, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>The text of a cell is drawn with SingleLine in place of TextBoxControl.</summary>
-    Friend Function CellTextTranspiler(instructions As IEnumerable(Of HarmonyLib.CodeInstruction)) As IEnumerable(Of HarmonyLib.CodeInstruction)
-        Dim code As List(Of HarmonyLib.CodeInstruction) = instructions.ToList()
-        For Each instruction As HarmonyLib.CodeInstruction In code
-            If instruction.opcode = Reflection.Emit.OpCodes.Ldc_I4 AndAlso CInt(instruction.operand) = (TextFormatFlags.EndEllipsis Or TextFormatFlags.TextBoxControl) Then
-                instruction.operand = CInt(TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine)
-            End If
-        Next
-        Return code
+    Friend Sub StringFormatPostfix(__result As StringFormat)
+        __result.FormatFlags = __result.FormatFlags And Not StringFormatFlags.LineLimit
+    End Sub
+
+    ''' <summary>"i" (Ignore) is left to the box only when it has a third button.</summary>
+    Friend Function DialogCharPrefix(__instance As Form, charCode As Char) As Boolean
+        Return Char.ToLowerInvariant(charCode) <> "i"c OrElse CType(boxButtons.GetValue(__instance), Button())(2) IsNot Nothing
     End Function
 
     Friend Sub SelectedValuePrefix(__instance As ListControl, ByRef value As Object)

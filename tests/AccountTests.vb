@@ -51,6 +51,15 @@ Public Class AccountTests
                             End Sub)
                 Assert.True(program.Shown(expected(i)), String.Join(" | ", program.Messages))
             Next
+            ' A sign typed into the name is refused; letters typed on into that message box leave it to its OK.
+            program.TypedInMessageBox = "iI"
+            program.Run(Sub()
+                            Forms.Form1.bt_dang_ky.PerformClick()
+                            TypeText(Forms.Dangky.txt_taikhoan, "ab-")
+                            Assert.Equal("ab", Forms.Dangky.txt_taikhoan.Text)
+                            Forms.Dangky.bt_cancel.PerformClick()
+                        End Sub)
+            Assert.True(program.Shown("Chỉ được nhập chữ và số !"))
             Assert.Equal(1, Rows("select * from taikhoan where taikhoan=@p0", account).Rows.Count)
         End Using
     End Sub

@@ -194,6 +194,9 @@ Public Class GoodsTests
                             ClickRow(list, Row(list, 0, CStr(receipt("ms"))), twice:=True)
                             Assert.Equal(2, Forms.Nhap_kho_nl.grv_bill.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                             Press(Forms.Nhap_kho_nl.bt_remove_bill)
+                            ' The list goes back to the ingredients with their received quantities.
+                            Dim listed As String() = Forms.Nhap_kho_nl.grv_hang.Rows.Cast(Of DataGridViewRow)().Select(Function(r) $"{r.Cells(1).Value}={r.Cells(4).Value}").ToArray()
+                            Assert.Equal({"Cà chua=100", "Hành=100"}, listed)
                             Forms.Nhap_kho_nl.Close()
                         End Sub)
             Assert.True(program.Shown("Hủy thành công!"))

@@ -48,6 +48,9 @@ Friend NotInheritable Class ProgramUnderTest
         End SyncLock
     End Sub
 
+    ''' <summary>What a user types into the next message box before it is answered.</summary>
+    Public TypedInMessageBox As String
+
     ''' <summary>The file that the next file dialog the program opens gets, as a user picks it.</summary>
     Public FileToChoose As String
 
@@ -67,6 +70,8 @@ Friend NotInheritable Class ProgramUnderTest
                 SyncLock Messages
                     Messages.Add(form.Text & ": " & text)
                 End SyncLock
+                If TypedInMessageBox IsNot Nothing Then TypeText(form.ActiveControl, TypedInMessageBox)
+                TypedInMessageBox = Nothing
                 Dim choice As String
                 SyncLock answers
                     choice = If(answers.Count > 0, answers.Dequeue().ToString(), buttons.First(Function(b) b IsNot Nothing).Text)

@@ -6,6 +6,14 @@ Friend Module Shop
         control.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Types the text into the control as the message loop hands on each character: the control and its form may take it as a dialog character, else the control gets it.</summary>
+    Friend Sub TypeText(control As Control, text As String)
+        For Each character As Char In text
+            Dim message As Message = Message.Create(control.Handle, &H102, New IntPtr(AscW(character)), IntPtr.Zero)
+            If Not control.PreProcessMessage(message) Then GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {message})
+        Next
+    End Sub
+
     ''' <summary>Clicks (or double-clicks) a row of a grid: it becomes the current row, then the grid gets the mouse event.</summary>
     Friend Sub ClickRow(grid As DataGridView, row As Integer, Optional twice As Boolean = False)
         Dim cell As DataGridViewCell = grid.Rows(row).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)

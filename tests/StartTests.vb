@@ -12,6 +12,11 @@ Public Class StartTests
                             Assert.Equal(368, form1.Height)
                             Assert.True(form1.bt_dang_ky.Bottom <= form1.ClientSize.Height)
                             Assert.Equal(FormWindowState.Normal, form1.WindowState)
+                            ' The login button draws its label.
+                            Using picture As New Bitmap(form1.bt_dangnhap.Width, form1.bt_dangnhap.Height)
+                                form1.bt_dangnhap.DrawToBitmap(picture, New Rectangle(Point.Empty, picture.Size))
+                                Assert.Contains(form1.bt_dangnhap.ForeColor.ToArgb(), From x In Enumerable.Range(0, picture.Width) From y In Enumerable.Range(0, picture.Height) Select pixel = picture.GetPixel(x, y).ToArgb())
+                            End Using
                         End Sub)
             Assert.Empty(program.Messages)
         End Using
