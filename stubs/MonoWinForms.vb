@@ -48,7 +48,7 @@ Friend Module MonoWinForms
                       prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DisplayMemberPrefix)),
                       postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DisplayMemberPostfix)))
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(TextRenderer), "FlagsToStringFormat"), postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(StringFormatPostfix)))
-        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(MessageBox).GetNestedType("MessageBoxForm", Reflection.BindingFlags.NonPublic), "ProcessDialogChar"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DialogCharPrefix)))
+        patcher.Patch(HarmonyLib.AccessTools.Method(boxButtons.DeclaringType, "ProcessDialogChar"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DialogCharPrefix)))
         patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "SelectedValue"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(SelectedValuePrefix)))
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Process), "Start", Type.EmptyTypes), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ProcessStartPrefix)))
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Printing.PrintDocument), "OnPrintPage"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(PrintPagePrefix)))

@@ -24,20 +24,6 @@ Public Class SearchTests
                                Select(Function(r) If(CStr(r.Cells(0).Value) = "", "total " & CStr(r.Cells(8).Value), CStr(r.Cells(0).Value))).ToList())
     End Function
 
-    ''' <summary>Whether the grid, as it draws itself, shows the cell's text in the given colour.</summary>
-    Private Shared Function Drawn(grid As DataGridView, row As Integer, column As Integer, colour As Color) As Boolean
-        Using picture As New Bitmap(grid.Width, grid.Height)
-            grid.DrawToBitmap(picture, New Rectangle(Point.Empty, grid.Size))
-            Dim cell As Rectangle = grid.GetCellDisplayRectangle(column, row, False)
-            For x As Integer = cell.Left To cell.Right - 1
-                For y As Integer = cell.Top To cell.Bottom - 1
-                    If picture.GetPixel(x, y).ToArgb() = colour.ToArgb() Then Return True
-                Next
-            Next
-        End Using
-        Return False
-    End Function
-
     <Fact>
     Public Sub BillsAreFoundWithinTheHoursOfTheRangeInTheirThreeKindsWithTheirTotal()
         Using program As ProgramUnderTest = WithRoomsAndMenu()
@@ -135,7 +121,7 @@ Public Class SearchTests
             Assert.Contains("Trái cây 1 150,000", lines)
             ' The bold total row is drawn with its sums.
             Assert.Contains("Tạm tính 2 170,000", lines)
-            Assert.True(program.Get(Function() Drawn(Forms.QL_ban_hang.gr_search_mon, lines.IndexOf("Tạm tính 2 170,000"), 2, Color.Red)))
+            Assert.True(program.Get(Function() Drawn(Forms.QL_ban_hang.gr_search_mon, Forms.QL_ban_hang.gr_search_mon.GetCellDisplayRectangle(2, lines.IndexOf("Tạm tính 2 170,000"), False), Color.Red)))
             Assert.DoesNotContain(lines, Function(l) l.StartsWith("Bia Sài Gòn 2"))
             ' The report prints on K57, K80 and A4, to the default printer.
             For Each paper As Integer In {0, 2, 3}

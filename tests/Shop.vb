@@ -14,6 +14,19 @@ Friend Module Shop
         Next
     End Sub
 
+    ''' <summary>Whether the control, as it draws itself, shows the given colour within the area.</summary>
+    Friend Function Drawn(control As Control, area As Rectangle, colour As Color) As Boolean
+        Using picture As New Bitmap(control.Width, control.Height)
+            control.DrawToBitmap(picture, New Rectangle(Point.Empty, control.Size))
+            For x As Integer = area.Left To area.Right - 1
+                For y As Integer = area.Top To area.Bottom - 1
+                    If picture.GetPixel(x, y).ToArgb() = colour.ToArgb() Then Return True
+                Next
+            Next
+        End Using
+        Return False
+    End Function
+
     ''' <summary>Clicks (or double-clicks) a row of a grid: it becomes the current row, then the grid gets the mouse event.</summary>
     Friend Sub ClickRow(grid As DataGridView, row As Integer, Optional twice As Boolean = False)
         Dim cell As DataGridViewCell = grid.Rows(row).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)

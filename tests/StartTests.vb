@@ -13,10 +13,7 @@ Public Class StartTests
                             Assert.True(form1.bt_dang_ky.Bottom <= form1.ClientSize.Height)
                             Assert.Equal(FormWindowState.Normal, form1.WindowState)
                             ' The login button draws its label.
-                            Using picture As New Bitmap(form1.bt_dangnhap.Width, form1.bt_dangnhap.Height)
-                                form1.bt_dangnhap.DrawToBitmap(picture, New Rectangle(Point.Empty, picture.Size))
-                                Assert.Contains(form1.bt_dangnhap.ForeColor.ToArgb(), From x In Enumerable.Range(0, picture.Width) From y In Enumerable.Range(0, picture.Height) Select pixel = picture.GetPixel(x, y).ToArgb())
-                            End Using
+                            Assert.True(Drawn(form1.bt_dangnhap, form1.bt_dangnhap.ClientRectangle, form1.bt_dangnhap.ForeColor))
                         End Sub)
             Assert.Empty(program.Messages)
         End Using
