@@ -91,6 +91,40 @@ Public Class AccountTests
     End Sub
 
     <Fact>
+    Public Sub GhiNhoKeepsTheLoginForTheNextStartWhileItIsTicked()
+        ' Windows' drive C:, as stubs/start-program makes it in the program's folder.
+        IO.Directory.CreateDirectory("C:\")
+        Try
+            Dim account As String
+            Using program As New ProgramUnderTest()
+                account = Register(program)
+                program.Run(Sub()
+                                Forms.Form1.cb_remember_account.Checked = True
+                                Forms.Form1.bt_dangnhap.PerformClick()
+                            End Sub)
+                program.WaitUntil(Function() Forms.QL_ban_hang.Visible)
+            End Using
+            For Each ticked As Boolean In {True, False}
+                Using program As New ProgramUnderTest()
+                    program.Run(Sub()
+                                    Assert.Equal(If(ticked, account, ""), Forms.Form1.tx_taikhoan.Text)
+                                    Assert.Equal(If(ticked, "secret1", ""), Forms.Form1.tx_pass.Text)
+                                    Assert.Equal(ticked, Forms.Form1.cb_remember_account.Checked)
+                                    Forms.Form1.cb_remember_account.Checked = False
+                                    If ticked Then Forms.Form1.bt_dangnhap.PerformClick()
+                                End Sub)
+                    If ticked Then program.WaitUntil(Function() Forms.QL_ban_hang.Visible)
+                End Using
+            Next
+        Finally
+            ' On Linux these are three names in the working folder.
+            IO.Directory.Delete("C:\")
+            IO.Directory.Delete("C:\VICache")
+            IO.File.Delete("C:\VICache\catologvi.txt")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ExitOnTheLoginWindowEndsTheProgram()
         Dim program As New ProgramUnderTest()
         program.Run(Sub() Forms.Form1.bt_thoat.PerformClick())

@@ -108,6 +108,37 @@ Public Class GoodsTests
     End Sub
 
     <Fact>
+    Public Sub MenuItemsAreImportedFromAnExcelSheetAndAFileThatIsNoWorkbookLeavesTheGridEmpty()
+        Using program As ProgramUnderTest = LoggedIn()
+            ' hang.xls: the header row and two items, one with a blank picture and barcode.
+            program.FileToChoose = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hang.xls")
+            program.Answer(DialogResult.Yes)
+            program.Run(Sub()
+                            Forms.QL_ban_hang.mm_tao_hang_moi.PerformClick()
+                            Press(Forms.Tao_hang_moi.bt_import_excel)
+                            Dim form As Hang_excel = Forms.Hang_excel
+                            Press(form.bt_chon_excel)
+                            Dim shown As String() = form.grv_hang_load.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) $"{r.Cells(0).Value}|{r.Cells(3).Value}|{r.Cells(5).Value}").ToArray()
+                            Assert.Equal({"Khô mực||120000", "Đậu phộng|8930005|25000"}, shown)
+                            Press(form.bt_add)
+                        End Sub)
+            Assert.True(program.Shown("Nhập danh sách hàng thành công!"))
+            program.WaitUntil(Function() Forms.QL_ban_hang.grv_menu.RowCount = 2)
+            Dim items As DataTable = Rows("select name, gia, giasi, soluong from hang where ms_company=@p0 order by ms", Company(program))
+            Assert.Equal({"Khô mực", "Đậu phộng"}, items.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).ToArray())
+            Assert.Equal({120000.0, 110000.0, 30.0}, {items.Rows(0)("gia"), items.Rows(0)("giasi"), items.Rows(0)("soluong")})
+            program.FileToChoose = IO.Path.GetTempFileName()
+            program.Run(Sub()
+                            Press(Forms.Hang_excel.bt_chon_excel)
+                            Assert.Equal(0, Forms.Hang_excel.grv_hang_load.RowCount)
+                        End Sub)
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            program.Run(Sub() Forms.Hang_excel.Close())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub IngredientsAreAddedWithTheirLossAndARecipeOrderTakesTheirStock()
         Using program As ProgramUnderTest = WithRooms()
             AddIngredient(program, "Khoai tây", 5, 1000)
