@@ -132,6 +132,7 @@ Public Class GoodsTests
                             Press(Forms.Hang_excel.bt_chon_excel)
                             Assert.Equal(0, Forms.Hang_excel.grv_hang_load.RowCount)
                         End Sub)
+            ' Mono's own OleDb connection ended the program from its finalizer.
             GC.Collect()
             GC.WaitForPendingFinalizers()
             program.Run(Sub() Forms.Hang_excel.Close())
