@@ -28,7 +28,14 @@ Public Class Add_ban
                 MessageBox.Show("Vui lòng chọn phòng khác.")
                 Exit Sub
             End If
-            If check_ban() Then
+            Dim merged As Boolean
+            Try
+                merged = check_ban()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
+            If merged Then
                 ' Read before Close, so the message uses the texts as they were when the merge was
                 ' confirmed.
                 Dim frtr As String = lbl_ban_from.Text
@@ -45,6 +52,7 @@ Public Class Add_ban
         sqlCnn = New SqlConnection(sqlconec)
         sqlCmd.Connection = sqlCnn
         Dim iIndex As Integer
+        Dim tr As SqlTransaction = Nothing
         Try
             ' Picks the target room's newest open bill (trangthai=1, highest ms). If there is
             ' none, the room counts as empty.
@@ -65,6 +73,8 @@ Public Class Add_ban
                 ' bill onto the target bill.
                 sqlStr = "Update bill_detail1 set ms_ban=@ms_ban_to"
                 sqlStr = sqlStr & " where ms_ban=@ms_ban_from"
+                tr = sqlCnn.BeginTransaction()
+                sqlCmd.Transaction = tr
                 sqlCmd.CommandText = sqlStr
                 sqlCmd.CommandType = CommandType.Text
                 sqlCmd.Parameters.Clear()
@@ -80,6 +90,8 @@ Public Class Add_ban
                     sqlCmd.Parameters.Clear()
                     sqlCmd.Parameters.AddWithValue("@ms", lbl_ms_bill.Text)
                     iIndex = sqlCmd.ExecuteNonQuery()
+                    tr.Commit()
+                    tr = Nothing
                     QL_ban_hang.lbl_vi_tri_ban_tam.Text = tx_vitri_from.Text
                     QL_ban_hang.ti_tat_sang.Start()
                     QL_ban_hang.lbl_ms_ban_chon.Text = dt.Rows(0).Item("ms").ToString()
@@ -95,7 +107,8 @@ Public Class Add_ban
                 Return False
             End If
         Catch ex As Exception
-            Exit Try
+            If tr IsNot Nothing Then tr.Rollback()
+            Throw
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
