@@ -57,6 +57,7 @@ Public Class Add_nhom_nl
             End If
         Catch ex As Exception
             ' Any error leaves the grid empty, because it was cleared before the query.
+            MessageBox.Show("Không thể tải danh sách nhóm nguyên liệu: " & ex.Message)
             Return
         Finally
             sqlCnn.Close()
