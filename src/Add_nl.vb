@@ -50,9 +50,9 @@ Public Class Add_nl
         Try
             ' Keeps only what was typed after the first num_add_code characters. Example: the
             ' field held "123" (num_add_code = 3) and "456789" was scanned after it, so the text
-            ' "123456789" becomes "456789". If the text is shorter than num_add_code, Substring
-            ' throws and the empty Catch ends the click with no message.
-            If bolen_added_code = True And num_add_code <> 0 Then
+            ' "123456789" becomes "456789". If nothing was added after those characters, the
+            ' text is kept as it is.
+            If bolen_added_code = True And num_add_code <> 0 And tx_code.Text.Length > num_add_code Then
                 tx_code.Text = tx_code.Text.Substring(num_add_code, tx_code.Text.Length - num_add_code)
             End If
 
@@ -81,6 +81,7 @@ Public Class Add_nl
                     pb_logo.ImageLocation = ""
                     tx_code_hang.Clear()
                     tx_code.Clear()
+                    lbl_ms_hang.Text = ""
                     MessageBox.Show("Thêm nguyên liệu mới thành công.")
                 Else
                     MessageBox.Show("Thêm nguyên liệu mới thất bại.")
@@ -123,7 +124,7 @@ Public Class Add_nl
                 tx_dvt.Text = dt.Rows(0)("dvt")
                 tx_gia.Text = dt.Rows(0)("giamv")
                 tx_huhao.Text = dt.Rows(0)("huhao")
-                tx_soluong.Text = dt.Rows(0)("soluong")
+                tx_soluong.Text = dt.Rows(0)("soluongnhap")
                 cb_nhom_set.SelectedValue = dt.Rows(0)("nhom")
                 ' Disables add and makes Enter press bt_change, so the loaded record is edited
                 ' rather than added again.
@@ -134,6 +135,7 @@ Public Class Add_nl
                 Return False
             End If
         Catch ex As Exception
+            Throw
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -321,9 +323,6 @@ Public Class Add_nl
                 tx_gia.Text = grv_hang.Rows(i).Cells(6).Value.ToString
                 tx_huhao.Text = grv_hang.Rows(i).Cells(7).Value.ToString
                 tx_soluong.Text = grv_hang.Rows(i).Cells(8).Value.ToString
-                ' Setting SelectedValue raises SelectedValueChanged, which reloads the grid for
-                ' this group.
-                cb_nhom_set.SelectedValue = grv_hang.Rows(i).Cells(9).Value.ToString
                 bt_add.Enabled = False
                 Me.AcceptButton = bt_change
                 ' Records the length of the loaded barcode, so a scan appended to it can be cut
@@ -337,6 +336,9 @@ Public Class Add_nl
                 Else
                     pb_logo.ImageLocation = ""
                 End If
+                ' Setting SelectedValue raises SelectedValueChanged, which reloads the grid for
+                ' this group.
+                cb_nhom_set.SelectedValue = grv_hang.Rows(i).Cells(9).Value.ToString
             End If
         Catch ex As Exception
 
@@ -424,7 +426,7 @@ Public Class Add_nl
                 tx_dvt.Text = dt.Rows(0)("dvt")
                 tx_gia.Text = dt.Rows(0)("giamv")
                 tx_huhao.Text = dt.Rows(0)("huhao")
-                tx_soluong.Text = dt.Rows(0)("soluong")
+                tx_soluong.Text = dt.Rows(0)("soluongnhap")
                 cb_nhom_set.SelectedValue = dt.Rows(0)("nhom")
                 bt_add.Enabled = False
                 Me.AcceptButton = bt_change
@@ -433,6 +435,7 @@ Public Class Add_nl
                 Return False
             End If
         Catch ex As Exception
+            Throw
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -525,7 +528,7 @@ Public Class Add_nl
             sqlStr = sqlStr & "where ms=@ms"
             sqlCmd.Parameters.Clear()
             ' lbl_ms_hang keeps the last record loaded by a grid click or a barcode lookup.
-            ' bt_nhap_lai does not reset it.
+            ' bt_nhap_lai and a successful add reset it.
             sqlCmd.Parameters.AddWithValue("@ms", lbl_ms_hang.Text)
             sqlCmd.CommandText = sqlStr
             sqlCmd.CommandType = CommandType.Text
@@ -551,13 +554,15 @@ Public Class Add_nl
     End Sub
 
     ''' <summary>
-    ''' Resets only name, image, item code and barcode, and switches Enter back to add.
+    ''' Resets only name, image, item code, barcode and the selected record id, and switches Enter
+    ''' back to add.
     ''' </summary>
     Private Sub bt_nhap_lai_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_nhap_lai.Click
         tx_select.Clear()
         pb_logo.ImageLocation = ""
         tx_code_hang.Clear()
         tx_code.Clear()
+        lbl_ms_hang.Text = ""
         bt_add.Enabled = True
         Me.AcceptButton = bt_add
     End Sub
