@@ -140,7 +140,7 @@ Public Class Creat_bill
                 Next
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -163,9 +163,9 @@ Public Class Creat_bill
 
     Private Sub bt_tim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_tim.Click
         If tx_tim.Text = "" Then
-            sqlStrhang = "Select * from hang"
+            sqlStrhang = "Select * from hang where ms_company=N'" & Form1.tx_ms_company.Text & "'"
             If cb_nhom_set.Text <> "Tất cả" Then
-                sqlStrhang += " where nhom=" & cb_nhom_set.SelectedValue & " and ms_company=N'" & Form1.tx_ms_company.Text & "'"
+                sqlStrhang += " and nhom=" & cb_nhom_set.SelectedValue
             End If
         Else 'if co tho tim
             sqlStrhang = "Select * from hang where name like N'%" & tx_tim.Text.Replace("'", "''") & "%' and ms_company=N'" & Form1.tx_ms_company.Text & "'"
@@ -323,7 +323,7 @@ Public Class Creat_bill
                 sothuc1 = Format(CStr(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(4).Value.ToString), "")
                 sothuc2 = Format(CStr(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value.ToString), "")
                 sothuc3 = Format(tx_sl_them.Text, "")
-                tong1 = sothuc3
+                tong1 = sothuc2 + sothuc3
                 tong2 = sothuc1 * tong1
                 grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value = (tong1)
                 grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(6).Value = (tong2)
@@ -448,6 +448,7 @@ Public Class Creat_bill
             sqlCmd.Parameters.AddWithValue("@ms_nv", Form1.tx_ms_login.Text)
             sqlCmd.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
             sqlCnn.Open()
+            sqlCmd.Transaction = sqlCnn.BeginTransaction()
             i = sqlCmd.ExecuteNonQuery
             If i > 0 Then
                 sqlStr = "Select top 1 * from bill where name_khach = @name_khach And trangthai = N'"
@@ -455,6 +456,7 @@ Public Class Creat_bill
                 dt.Clear()
                 sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
                 sqlAdap.SelectCommand.Parameters.AddWithValue("@name_khach", tx_name.Text)
+                sqlAdap.SelectCommand.Transaction = sqlCmd.Transaction
                 sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
                 sqlAdap.Fill(dt)
 
@@ -493,6 +495,7 @@ Public Class Creat_bill
                         Next
                         
                         If i > 0 Then
+                            sqlCmd.Transaction.Commit()
                             Return True
                         Else
                             Return False
@@ -505,7 +508,7 @@ Public Class Creat_bill
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -579,10 +582,13 @@ Public Class Creat_bill
             sqlCmd.Parameters.AddWithValue("@sdt_khach", tx_sdt.Text)
             sqlCmd.Parameters.AddWithValue("@ms", lbl_ms_bill.Text)
             sqlCnn.Open()
+            sqlCmd.Transaction = sqlCnn.BeginTransaction()
             i = sqlCmd.ExecuteNonQuery
             If i > 0 Then
-                '''xoa chi tiet bill detail
-                sqlStr = "Delete from bill_detail where ms_bill=@ms_bill"
+                '''tra lai so luong cu va xoa chi tiet bill detail
+                sqlStr = "Update hang set soluong = soluong + (select sum(sl) from bill_detail where ms_hang = hang.ms and ms_bill=@ms_bill) "
+                sqlStr += "where ms in (select ms_hang from bill_detail where ms_bill=@ms_bill); "
+                sqlStr += "Delete from bill_detail where ms_bill=@ms_bill"
                 sqlCmd.CommandText = sqlStr
                 sqlCmd.CommandType = CommandType.Text
                 sqlCmd.Parameters.Clear()
@@ -590,16 +596,6 @@ Public Class Creat_bill
                 i = sqlCmd.ExecuteNonQuery
                 '''nhap lai
                 If i > 0 Then
-                    For Row = 0 To grv_bill.Rows.Count - 2
-                        tong1 = Format(grv_bill.Rows(Row).Cells(5).Value, "")
-                        sqlStr = "Update hang set soluong = soluong + @sl where ms=@ms"
-                        sqlCmd.Parameters.Clear()
-                        sqlCmd.Parameters.AddWithValue("@sl", tong1)
-                        sqlCmd.Parameters.AddWithValue("@ms", Convert.ToString(grv_bill.Rows(Row).Cells(1).Value))
-                        sqlCmd.CommandText = sqlStr
-                        sqlCmd.CommandType = CommandType.Text
-                        i = sqlCmd.ExecuteNonQuery
-                    Next
 
                     If i > 0 Then
                         ''''nhap chi tiet bill
@@ -633,6 +629,7 @@ Public Class Creat_bill
                                 i = sqlCmd.ExecuteNonQuery
                             Next
                             If i > 0 Then
+                                sqlCmd.Transaction.Commit()
                                 Return True
                             Else
                                 Return False
@@ -648,7 +645,7 @@ Public Class Creat_bill
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -925,7 +922,11 @@ Public Class Creat_bill
 
     Private Sub tx_tra_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tx_tra.TextChanged
         sothuc1 = Format(tx_tong.Text, "")
-        sothuc2 = Format(tx_tra.Text, "")
+        If tx_tra.Text <> "" Then
+            sothuc2 = Format(tx_tra.Text, "")
+        Else
+            sothuc2 = 0
+        End If
         sothuc3 = sothuc1 - sothuc2
         tx_no.Text = Format(sothuc3, "#,#")
     End Sub
