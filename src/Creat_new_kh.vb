@@ -113,6 +113,7 @@ Public Class Creat_new_kh
                     bt_change.Enabled = True
                     bt_remove.Enabled = True
                     bt_tao_don_hang.Enabled = True
+                    QL_ban_hang.lbl_ms_kh.Text = lbl_ms_cus.Text
                 End If
             Else
                 If tx_name.Text.Length < 1 Then
@@ -440,6 +441,9 @@ Public Class Creat_new_kh
             If re = True Then
                 MessageBox.Show("Gỡ bỏ khách hàng thành công.")
                 Call Load_cus()
+                Call bt_lammoi_Click(sender, e)
+                bt_tao_don_hang.Enabled = False
+                If QL_ban_hang.lbl_ms_kh.Text = lbl_ms_cus.Text Then QL_ban_hang.lbl_ms_kh.Text = ""
             Else
                 MessageBox.Show("Gỡ bỏ khách hàng thất bại.")
             End If
@@ -459,8 +463,8 @@ Public Class Creat_new_kh
             sqlCmd.CommandText = sqlStr
             sqlCmd.CommandType = CommandType.Text
             sqlCmd.Parameters.Clear()
-            ' Deletes the customer whose ms is in lbl_ms_cus. After success the grid reloads, but
-            ' the fields keep the removed customer's data.
+            ' Deletes the customer whose ms is in lbl_ms_cus. After success the grid reloads and
+            ' the fields are cleared.
             sqlCmd.Parameters.AddWithValue("@ms", lbl_ms_cus.Text)
             Dim re As Integer = sqlCmd.ExecuteNonQuery()
             If re > 0 Then
