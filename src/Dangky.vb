@@ -71,6 +71,7 @@ Public Class Dangky
         sqlCmd.Connection = sqlCnn
         sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
         dt.Clear()
+        Dim tran As SqlTransaction = Nothing
         Try
             sqlCnn.Open() : sqlAdap.Fill(dt)
             If dt.Rows.Count > 0 Then
@@ -83,6 +84,7 @@ Public Class Dangky
                 sqlStr = sqlStr + "0,1,1,3,N'" & Form1.tx_version.Text & "',"
                 sqlStr = sqlStr + "'',1,0,0)"
                 sqlCmd.CommandText = sqlStr : sqlCmd.CommandType = CommandType.Text
+                tran = sqlCnn.BeginTransaction() : sqlCmd.Transaction = tran
                 Dim is_act As Integer = sqlCmd.ExecuteNonQuery
                 If is_act > 0 Then
                     Dim ms_company As String
@@ -90,6 +92,7 @@ Public Class Dangky
                     sqlStr = "Select ms from taikhoan where taikhoan = N'" & txt_taikhoan.Text.Replace("'", "''") & "'"
                     dt.Clear()
                     sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
+                    sqlAdap.SelectCommand.Transaction = tran
                     sqlAdap.Fill(dt)
                     If dt.Rows.Count > 0 Then
                         ms_company = dt.Rows(0).Item("ms").ToString
@@ -103,6 +106,7 @@ Public Class Dangky
                             sqlStr = "Select ms from info_company where ms_company = N'" & ms_company.Replace("'", "''") & "'"
                             dt.Clear()
                             sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
+                            sqlAdap.SelectCommand.Transaction = tran
                             sqlAdap.Fill(dt)
                             If dt.Rows.Count > 0 Then
                                 ms_chuoi = dt.Rows(0).Item("ms").ToString
@@ -129,6 +133,7 @@ Public Class Dangky
                                             sqlCmd.CommandText = sqlStr : sqlCmd.CommandType = CommandType.Text
                                             Dim is_act6 As Integer = sqlCmd.ExecuteNonQuery
                                             If is_act6 > 0 Then
+                                                tran.Commit()
                                                 MsgBox("Tạo tài khoản thành công !", MsgBoxStyle.Information, "Ok !")
                                                 Form1.Show()
                                                 Form1.tx_taikhoan.Text = txt_taikhoan.Text
@@ -150,7 +155,9 @@ Public Class Dangky
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Lỗi !")
         Finally
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             sqlCnn.Close() : sqlAdap.Dispose() : sqlCmd.Dispose() : sqlCnn.Dispose()
         End Try
     End Function
