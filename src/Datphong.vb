@@ -170,19 +170,21 @@ Public Class Datphong
     End Sub
     Function check_time_dat() As Boolean
         Try
-            ' Only bookings of the current branch are checked. Returns True on a clash; an
-            ' exception falls through the Catch and returns False, the same as no clash.
+            ' Only bookings of the current branch are checked, leaving out the booking in
+            ' lbl_ms_dat so a change is not compared with itself. Returns True on a clash, and
+            ' also when the query fails.
             sqlStr = "Select * from datphong where vitrip=N'" & cb_phong.SelectedIndex + 1 & "' "
             ' A clash is an existing booking that contains the new start, contains the new end, or
-            ' lies strictly inside the new range. All tests are strict, so ranges that only touch
-            ' do not clash, such as an old end equal to the new start.
+            ' lies inside the new range, ends included. Ranges that only touch do not clash, such
+            ' as an old end equal to the new start.
             sqlStr += "and ((batdau < CONVERT(VARCHAR(24),'" & pi_1.Value & "',113) and ketthuc > CONVERT(VARCHAR(24),'" & pi_1.Value & "',113)) "
             sqlStr += "or (batdau < CONVERT(VARCHAR(24),'" & pi_2.Value & "',113) and ketthuc > CONVERT(VARCHAR(24),'" & pi_2.Value & "',113)) "
-            sqlStr += "or (batdau > CONVERT(VARCHAR(24),'" & pi_1.Value & "',113) and ketthuc < CONVERT(VARCHAR(24),'" & pi_2.Value & "',113))) "
-            sqlStr &= " and ms_chuoi=@ms_chuoi"
+            sqlStr += "or (batdau >= CONVERT(VARCHAR(24),'" & pi_1.Value & "',113) and ketthuc <= CONVERT(VARCHAR(24),'" & pi_2.Value & "',113))) "
+            sqlStr &= " and ms_chuoi=@ms_chuoi and CONVERT(NVARCHAR(50),ms)<>@ms_dat"
             sqlCnn = New SqlConnection(sqlconec)
             sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
             sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", Form1.tx_ms_chuoi.Text)
+            sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_dat", lbl_ms_dat.Text)
             sqlCnn.Open()
             ' dt is shared by the whole form, so it is cleared before each fill to drop rows left
             ' from an earlier call.
@@ -194,6 +196,7 @@ Public Class Datphong
                 Return False
             End If
         Catch ex As Exception
+            Return True
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -317,6 +320,12 @@ Public Class Datphong
                 Else
                     bt_nhanphong.Enabled = False
                 End If
+            Else
+                lbl_ms_dat.Text = ""
+                bt_tao_don_hang.Enabled = True
+                bt_change.Enabled = False
+                bt_remove.Enabled = False
+                bt_nhanphong.Enabled = False
             End If
         Catch ex As Exception
         Finally
@@ -364,7 +373,9 @@ Public Class Datphong
 
     Private Sub bt_change_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_change.Click
         If MsgBox("Bạn chắc chắn muốn thay đổi?", MsgBoxStyle.YesNo, "Chú ý!") = MsgBoxResult.Yes Then
-            If chang_cus() Then
+            If check_time_dat() = True Then
+                MessageBox.Show("Phòng này đã được đặt trước trong thời gian này.")
+            ElseIf chang_cus() Then
                 Load_dat()
                 MessageBox.Show("Thay đổi đặt phòng thành công.")
             Else
@@ -471,7 +482,10 @@ Public Class Datphong
                 QL_ban_hang.lbl_vi_tri_ban.Text = cb_phong.SelectedIndex + 1
                 QL_ban_hang.lbl_cus_tratruoc.Text = tx_tra_truoc.Text
                 QL_ban_hang.lbl_ms_cus_nhanphong.Text = lbl_ms_cus.Text
-                chang_status_datphong()
+                If Not chang_status_datphong() Then
+                    MessageBox.Show("Nhận phòng thất bại.")
+                    Exit Sub
+                End If
                 QL_ban_hang.ti_nhanphong.Start()
                 Close()
             Else

@@ -152,6 +152,9 @@ Public Class GuestTests
             OpenBookings(program, "Đỗ Thị Giang", second)
             program.Run(Sub() Book(Forms.Datphong, 3, day.AddHours(12), day.AddHours(16), "0"))
             Assert.True(program.Shown("Phòng này đã được đặt trước trong thời gian này."))
+            ' So is a booking that starts with it and ends after it.
+            program.Run(Sub() Book(Forms.Datphong, 3, day.AddHours(10), day.AddHours(16), "0"))
+            Assert.Equal(2, program.Messages.Where(Function(m) m.Contains("Phòng này đã được đặt trước")).Count())
             Assert.Empty(Rows("select * from datphong where sdtkh=@p0", second).Rows)
             program.Run(Sub()
                             Dim form As Datphong = Forms.Datphong
