@@ -29,8 +29,9 @@ Public Class Form1
             If My.Computer.FileSystem.FileExists(currentDir & "\dravedex_update.exe") Then
                 Dim Processes() As Process = System.Diagnostics.Process.GetProcesses()
                 Try
-                    For Each oneprocess As Process In Process.GetProcessesByName("dravedex_update.exe").ToArray
+                    For Each oneprocess As Process In Process.GetProcessesByName("dravedex_update").ToArray
                         oneprocess.Kill()
+                        oneprocess.WaitForExit()
                     Next
                 Catch ex As Exception
                 End Try
@@ -153,7 +154,8 @@ Public Class Form1
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Lỗi !")
+            Return False
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -263,6 +265,10 @@ Public Class Form1
             Dim iResult As Integer = sqlCmd.ExecuteNonQuery()
             sqlCnn.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Lỗi !")
+        Finally
+            sqlCnn.Close()
+            sqlCnn.Dispose()
         End Try
     End Sub
 
@@ -413,6 +419,7 @@ Public Class Form1
                     If dem = 2 Then Ocungtest = "F:\"
                     If dem = 3 Then Ocungtest = "G:\"
                     If dem = 4 Then Ocungtest = "H:\"
+                    path = New System.IO.DirectoryInfo(Ocungtest)
                     dem += 1
                     If dem = 5 Then
                         tamo = 8
