@@ -110,7 +110,7 @@ Public Class Info_company
             pb_logo.Load(grv_chuoi.Rows(dong).Cells(8).Value.ToString)
             pb_logo.SizeMode = PictureBoxSizeMode.StretchImage
         Else
-            pb_logo.ImageLocation = ""
+            pb_logo.ImageLocation = grv_chuoi.Rows(dong).Cells(8).Value.ToString
         End If
 
     End Sub
@@ -362,6 +362,7 @@ Public Class Info_company
             End If
 
         Catch ex As Exception
+            MsgBox("Tạo chuỗi thất bại !" & vbCrLf & ex.Message, vbOKOnly, "Lỗi !")
             Return False
         Finally
             sqlCnn.Close()
