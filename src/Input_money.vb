@@ -128,6 +128,7 @@ Public Class Input_money
     Private Sub bt_ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_ok.Click
         Try
             Dim khachdua_1k As Double = 0
+            tinhtoan()
             ' The sales screen receives the tendered amount in thousands, e.g. 250,000 becomes
             ' 250.
             khachdua_1k = khachdua / 1000

@@ -265,6 +265,15 @@ Public Class SalesTests
             Dim row As DataRow = Bill(program)
             Assert.Equal(0, row("trangthai"))
             Assert.Equal(170000.0, row("tongtien"))
+            ' A typed amount counts as the banknotes do.
+            StartSession(program, Forms_(program, "bt_ban_12"), "Bia Sài Gòn")
+            program.Run(Sub()
+                            Press(Forms.QL_ban_hang.tx_kh_dua)
+                            TypeText(Forms.Input_money.tx_khach_dua, "50000")
+                            Press(Forms.Input_money.bt_ok)
+                            Assert.Equal("50", Forms.QL_ban_hang.tx_kh_dua.Text)
+                            Assert.Equal("30,000", Forms.QL_ban_hang.tx_thoi_lai.Text)
+                        End Sub)
         End Using
     End Sub
 
