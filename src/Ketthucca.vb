@@ -91,6 +91,7 @@ Public Class Ketthucca
                 End If
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             Finally
                 sqlCnn.Close()
                 sqlCnn.Dispose()
