@@ -43,6 +43,8 @@ Public Class Khuyenmai
                 bt_tao.Enabled = False
             End If
         Catch ex As Exception
+            bt_tao.Enabled = False
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -53,8 +55,8 @@ Public Class Khuyenmai
         If MsgBox("Bạn chắc chắn muốn tạo khuyễn mãi này?", MsgBoxStyle.YesNo, "Chú ý!") = MsgBoxResult.Yes Then
             If check_giam() = True Then
                 ' .Date drops the time of day, so each end of the range is a whole day.
-                Dim sd1 As String = Format(pi_1.Value.Date, "MM/dd/yyyy")
-                Dim sd2 As String = Format(pi_2.Value.Date, "MM/dd/yyyy")
+                Dim sd1 As Date = pi_1.Value.Date
+                Dim sd2 As Date = pi_2.Value.Date
                 ' A new connection is made on each click because the Finally block disposes the
                 ' previous one.
                 sqlCnn = New SqlConnection(sqlconec)
@@ -90,6 +92,7 @@ Public Class Khuyenmai
                         MessageBox.Show("Tạo khuyến mãi thất bại.")
                     End If
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 Finally
                     sqlCnn.Close()
                     sqlCmd.Dispose()
@@ -135,6 +138,7 @@ Public Class Khuyenmai
                     MessageBox.Show("Hủy khuyến mãi thất bại.")
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             Finally
                 sqlCnn.Close()
                 sqlCmd.Dispose()
