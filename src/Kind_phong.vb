@@ -54,6 +54,7 @@ Public Class Kind_phong
             cb_chuoi.ValueMember = "ms"
             cb_chuoi.DisplayMember = "name1"
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -74,7 +75,7 @@ Public Class Kind_phong
         sqlCnn = New SqlConnection(sqlconec)
         sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
         sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
-        sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", cb_chuoi.SelectedValue.ToString)
+        sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", Convert.ToString(cb_chuoi.SelectedValue))
         gr_kindphong.Rows.Clear()
         ' dt is a form-level table reused on every load. Clearing it keeps Fill from adding to the
         ' previous branch's rows.
@@ -284,8 +285,8 @@ Public Class Kind_phong
             sqlStr = sqlStr & "ms_company,ms_chuoi)"
 
             sqlStr = sqlStr & "Values (@namelp,"
-            sqlStr = sqlStr & "N'" & gio_01 & "',N'" & gia_01 & "',N'" & gio_02 & "',N'" & gia_02 & "',N'" & gio_03 & "',N'" & gia_03 & "',"
-            sqlStr = sqlStr & "N'" & ngay_01 & "',N'" & giangay_01 & "',N'" & ngay_02 & "',N'" & giangay_02 & "',N'" & ngay_03 & "',N'" & giangay_03 & "',"
+            sqlStr = sqlStr & "N'" & gio_01 & "',N'" & gia_01.ToString(CultureInfo.InvariantCulture) & "',N'" & gio_02 & "',N'" & gia_02.ToString(CultureInfo.InvariantCulture) & "',N'" & gio_03 & "',N'" & gia_03.ToString(CultureInfo.InvariantCulture) & "',"
+            sqlStr = sqlStr & "N'" & ngay_01 & "',N'" & giangay_01.ToString(CultureInfo.InvariantCulture) & "',N'" & ngay_02 & "',N'" & giangay_02.ToString(CultureInfo.InvariantCulture) & "',N'" & ngay_03 & "',N'" & giangay_03.ToString(CultureInfo.InvariantCulture) & "',"
             ' The combo index is stored as alowcheck; gr_kindphong_MouseClick maps it back to
             ' SelectedIndex.
             sqlStr = sqlStr & "N'" & cb_check_in_out.SelectedIndex & "',@giocheck,"
@@ -507,12 +508,12 @@ Public Class Kind_phong
 
             sqlCnn.Open()
             sqlStr = "Update loaiphong set namelp=@namelp,"
-            sqlStr = sqlStr & "gio1=N'" & gio_01 & "',gia1=N'" & gia_01 & "',"
-            sqlStr = sqlStr & "gio2=N'" & gio_02 & "',gia2=N'" & gia_02 & "',"
-            sqlStr = sqlStr & "gio3=N'" & gio_03 & "',gia3=N'" & gia_03 & "',"
-            sqlStr = sqlStr & "ngay1=N'" & ngay_01 & "',giangay1=N'" & giangay_01 & "',"
-            sqlStr = sqlStr & "ngay2=N'" & ngay_02 & "',giangay2=N'" & giangay_02 & "',"
-            sqlStr = sqlStr & "ngay3=N'" & ngay_03 & "',giangay3=N'" & giangay_03 & "',"
+            sqlStr = sqlStr & "gio1=N'" & gio_01 & "',gia1=N'" & gia_01.ToString(CultureInfo.InvariantCulture) & "',"
+            sqlStr = sqlStr & "gio2=N'" & gio_02 & "',gia2=N'" & gia_02.ToString(CultureInfo.InvariantCulture) & "',"
+            sqlStr = sqlStr & "gio3=N'" & gio_03 & "',gia3=N'" & gia_03.ToString(CultureInfo.InvariantCulture) & "',"
+            sqlStr = sqlStr & "ngay1=N'" & ngay_01 & "',giangay1=N'" & giangay_01.ToString(CultureInfo.InvariantCulture) & "',"
+            sqlStr = sqlStr & "ngay2=N'" & ngay_02 & "',giangay2=N'" & giangay_02.ToString(CultureInfo.InvariantCulture) & "',"
+            sqlStr = sqlStr & "ngay3=N'" & ngay_03 & "',giangay3=N'" & giangay_03.ToString(CultureInfo.InvariantCulture) & "',"
             sqlStr = sqlStr & "alowcheck=N'" & cb_check_in_out.SelectedIndex & "',giocheck=@giocheck,"
             sqlStr = sqlStr & "som1=N'" & som1 & "',som1phi=N'" & som1phi & "',"
             sqlStr = sqlStr & "som2=N'" & som2 & "',som2phi=N'" & som2phi & "',"
