@@ -65,13 +65,13 @@ Public Class Kindphong
     End Sub
 
     ''' <summary>
-    ''' Fills the grid with the room types of the company and the branch picked in cb_chuoi. It
-    ''' needs a selection in cb_chuoi, because the SelectedValue read comes before the Try.
+    ''' Fills the grid with the room types of the company and the branch picked in cb_chuoi. With
+    ''' no selection in cb_chuoi the branch is read as "" and the grid is left empty.
     ''' </summary>
     Private Sub Load_kind_phong()
         sqlStr = "Select * from kindphong where ms_company=@ms_company"
         sqlStr = sqlStr & " and ms_chuoi=@ms_chuoi"
-        Dim msChuoi As String = cb_chuoi.SelectedValue.ToString
+        Dim msChuoi As String = Convert.ToString(cb_chuoi.SelectedValue)
         sqlCnn = New SqlConnection(sqlconec)
         sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
         sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
