@@ -7,6 +7,7 @@ Public Class Move_ban
     Dim sqlAdap As New SqlDataAdapter
     Dim dt As New DataTable
     Dim sqlconec As String
+    Dim loi_chuyen As String = ""
 
     Private Sub bt_dong_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_dong.Click
         Me.Close()
@@ -14,8 +15,10 @@ Public Class Move_ban
     Private Sub Move_ban_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sqlconec = Form1.tx_sql.Text
         Call Load_phong()
-        ' Needs at least one room loaded; with an empty list, index 0 is out of range.
-        Me.cb_ban_to.SelectedIndex = 0
+        ' Needs at least one room loaded; with an empty list no room is selected.
+        If Me.cb_ban_to.Items.Count > 0 Then
+            Me.cb_ban_to.SelectedIndex = 0
+        End If
     End Sub
 
     Private Sub bt_dongy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_dongy.Click
@@ -24,7 +27,11 @@ Public Class Move_ban
             MessageBox.Show("Vui lòng chọn phòng khác.")
         Else
             If check_ban() = True Then
-                MessageBox.Show("Phòng này đang có khách. Vui lòng chọn phòng khác.")
+                If loi_chuyen <> "" Then
+                    MessageBox.Show(loi_chuyen)
+                Else
+                    MessageBox.Show("Phòng này đang có khách. Vui lòng chọn phòng khác.")
+                End If
             Else
                 Dim phong_ab As String = lbl_ban_from.Text
                 Dim phong_toi As String = cb_ban_to.Text
@@ -41,6 +48,7 @@ Public Class Move_ban
     Public Function check_ban() As Boolean
         sqlCnn = New SqlConnection(sqlconec)
         sqlCmd.Connection = sqlCnn
+        loi_chuyen = ""
         Try
             sqlStr = "Select top 1 * from bill1 where vt_ban = @vt_ban and ms_company=@ms_company "
             sqlStr += "and ms_chuoi=@ms_chuoi and trangthai=1 order by ms desc"
@@ -80,8 +88,11 @@ Public Class Move_ban
 
                 Return False
             End If
+            loi_chuyen = "Không tìm thấy hóa đơn để chuyển."
+            Return True
         Catch ex As Exception
-            ' A database error reaches the caller as True, so it shows the room-occupied message.
+            ' A database error reaches the caller as True, with its text kept in loi_chuyen.
+            loi_chuyen = ex.Message
             Return True
         Finally
             sqlCnn.Close()
@@ -109,7 +120,7 @@ Public Class Move_ban
                 Me.cb_ban_to.DisplayMember = "namep"
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
