@@ -219,8 +219,10 @@ Public Class Nhap_kho
                     End Select
                 Next
             End If
-            lbl_row_bill.Text = grv_bill.RowCount - 2
-            lbl_ten_hang.Text = grv_bill.Rows.Item(grv_bill.RowCount - 2).Cells(2).Value.ToString
+            If Not bolen_added Then
+                lbl_row_bill.Text = grv_bill.RowCount - 2
+            End If
+            lbl_ten_hang.Text = grv_bill.Rows.Item(CInt(lbl_row_bill.Text)).Cells(2).Value.ToString
             Call tong_bill()
         Catch ex As Exception
         End Try
@@ -240,6 +242,7 @@ Public Class Nhap_kho
                     sothuc2 = sothuc2 + 1
                     tong1 = sothuc2 * sothuc1
                     grv_bill.Rows.Item(i).Cells(6).Value = sothuc2
+                    lbl_row_bill.Text = i
                     If tong1 > 999 Then
                         grv_bill.Rows.Item(i).Cells(7).Value = Format(tong1, "#,#")
                     Else
@@ -281,6 +284,10 @@ Public Class Nhap_kho
 #End Region
 
     Private Sub bt_them_sl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_them_sl.Click
+        If bolen_creat_bill Then
+            MessageBox.Show("Phiếu nhập kho đã tạo xong hãy hủy để làm lại!")
+            Exit Sub
+        End If
         If tx_sl_them.Text <> "" Then
 
             Try
@@ -298,6 +305,10 @@ Public Class Nhap_kho
     End Sub
 
     Private Sub bt_giam_sl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_giam_sl.Click
+        If bolen_creat_bill Then
+            MessageBox.Show("Phiếu nhập kho đã tạo xong hãy hủy để làm lại!")
+            Exit Sub
+        End If
         If tx_sl_them.Text <> "" Then
 
             Try
@@ -315,6 +326,10 @@ Public Class Nhap_kho
         End If
     End Sub
     Private Sub bt_remove_mon_bill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_remove_mon_bill.Click
+        If bolen_creat_bill Then
+            MessageBox.Show("Phiếu nhập kho đã tạo xong hãy hủy để làm lại!")
+            Exit Sub
+        End If
         Dim i As Integer
         Try
             grv_bill.Rows.RemoveAt(lbl_row_bill.Text)
@@ -360,6 +375,7 @@ Public Class Nhap_kho
 
     Function creat_bill() As Boolean
         Dim i As Integer
+        Dim tran As SqlTransaction = Nothing
         ' The last grid row is the blank new row, used as the total line; tong_bill keeps the bill
         ' total in its cell 7. A grouped value such as "2,300" is read back as 2300 here and sent
         ' as "2300".
@@ -384,16 +400,20 @@ Public Class Nhap_kho
             sqlCmd.Parameters.Add("@ms_company", SqlDbType.NVarChar).Value = Form1.tx_ms_company.Text
             sqlCmd.Parameters.Add("@ms_chuoi", SqlDbType.NVarChar).Value = Form1.tx_ms_chuoi.Text
             sqlCnn.Open()
+            tran = sqlCnn.BeginTransaction()
+            sqlCmd.Transaction = tran
             i = sqlCmd.ExecuteNonQuery
             If i > 0 Then
                 ' The id of the receipt just inserted is taken as the newest open (trangthai '0')
-                ' receipt of this chain, by ms descending.
+                ' receipt of this chain and this login, by ms descending.
                 sqlStr = "Select top 1 * from nhap where trangthai = N'0'"
-                sqlStr = sqlStr & " and ms_chuoi=@ms_chuoi"
+                sqlStr = sqlStr & " and ms_chuoi=@ms_chuoi and ms_nv=@ms_nv"
                 sqlStr = sqlStr & " order by ms desc"
                 dt.Clear()
                 sqlAdap = New SqlClient.SqlDataAdapter(sqlStr, sqlCnn)
+                sqlAdap.SelectCommand.Transaction = tran
                 sqlAdap.SelectCommand.Parameters.Add("@ms_chuoi", SqlDbType.NVarChar).Value = Form1.tx_ms_chuoi.Text
+                sqlAdap.SelectCommand.Parameters.Add("@ms_nv", SqlDbType.NVarChar).Value = Form1.tx_ms_login.Text
                 sqlAdap.Fill(dt)
                 If dt.Rows.Count > 0 Then
                     lbl_ms_bill.Text = dt.Rows.Item(0).Item("ms").ToString
@@ -449,7 +469,19 @@ Public Class Nhap_kho
                     End If
                 End If
             End If
+            If creat_bill Then
+                tran.Commit()
+            Else
+                tran.Rollback()
+            End If
         Catch ex As Exception
+            creat_bill = False
+            If tran IsNot Nothing Then
+                Try
+                    tran.Rollback()
+                Catch
+                End Try
+            End If
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -477,6 +509,7 @@ Public Class Nhap_kho
     End Sub
     Function remove_bill() As Boolean
         Dim i As Integer
+        Dim tran As SqlTransaction = Nothing
         sqlCnn = New SqlClient.SqlConnection(sqlconec)
         sqlCmd.Connection = sqlCnn
         Try
@@ -487,6 +520,8 @@ Public Class Nhap_kho
             sqlCmd.Parameters.Clear()
             sqlCmd.Parameters.Add("@ms", SqlDbType.VarChar).Value = lbl_ms_bill.Text
             sqlCnn.Open()
+            tran = sqlCnn.BeginTransaction()
+            sqlCmd.Transaction = tran
             i = sqlCmd.ExecuteNonQuery
             ' If no header matched lbl_ms_bill, details and stock are left as they are and the
             ' result is False.
@@ -520,7 +555,19 @@ Public Class Nhap_kho
                     remove_bill = False
                 End If
             End If
+            If remove_bill Then
+                tran.Commit()
+            Else
+                tran.Rollback()
+            End If
         Catch ex As Exception
+            remove_bill = False
+            If tran IsNot Nothing Then
+                Try
+                    tran.Rollback()
+                Catch
+                End Try
+            End If
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -609,9 +656,9 @@ Public Class Nhap_kho
     ''' </summary>
     Function Search_code_add() As Boolean
         bolen_search_code = False
-        If grv_hang.Rows.Count > 1 Then
+        If grv_hang.Rows.Count > 0 Then
             For i As Integer = 0 To grv_hang.Rows.Count - 1
-                If grv_hang.Rows.Item(i).Cells(6).Value.ToString = tx_code.Text Then
+                If Convert.ToString(grv_hang.Rows.Item(i).Cells(6).Value) = tx_code.Text Then
                     bolen_search_code = True
                     lbl_row_hang.Text = i
                 End If
@@ -621,6 +668,10 @@ Public Class Nhap_kho
     End Function
 
     Private Sub bt_dat_sl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_dat_sl.Click
+        If bolen_creat_bill Then
+            MessageBox.Show("Phiếu nhập kho đã tạo xong hãy hủy để làm lại!")
+            Exit Sub
+        End If
         If tx_sl_them.Text <> "" Then
 
             Try
