@@ -43,7 +43,7 @@ Public Class Person_admin
         sqlCnn = New SqlConnection(sqlconec)
         sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
         sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
-        sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", cb_chuoi.SelectedValue.ToString)
+        sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", Convert.ToString(cb_chuoi.SelectedValue))
         grv_account.Rows.Clear()
         dt.Clear()
         Try
@@ -87,6 +87,7 @@ Public Class Person_admin
             End If
             Exit Sub
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         Finally
             sqlCnn.Close()
@@ -163,7 +164,7 @@ Public Class Person_admin
         dt.Columns.Add("Text", GetType(String))
         dt.Columns.Add("Value", GetType(Integer))
         Dim admin As String = Form1.tx_admin_login.Text.ToString
-        If admin = "2" Then
+        If admin = "1" OrElse admin = "2" Then
             dt.Rows.Add("Admin", 3)
             dt.Rows.Add("Quản lý", 4)
             dt.Rows.Add("Nhân viên", 5)
@@ -517,6 +518,7 @@ Public Class Person_admin
             cb_chuoi.ValueMember = "ms"
             cb_chuoi.DisplayMember = "name1"
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         Finally
             sqlCnn.Close()
