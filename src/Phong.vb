@@ -29,6 +29,7 @@ Public Class Phong
     Private Sub Phong_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sqlconec = Form1.tx_sql.Text
         load_chuoi()
+        If cb_chuoi.SelectedValue Is Nothing Then Return
         Load_kind_phong()
         Load_kind_phong2()
         Load_phong1()
@@ -48,8 +49,8 @@ Public Class Phong
         If Form1.tx_admin_login.Text <> "2" Then
             sqlStr = sqlStr & " and ms=@ms"
         End If
-        sqlCnn = New SqlConnection(sqlconec)
-        sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
+        Dim sqlCnn As New SqlConnection(sqlconec)
+        Dim sqlAdap As New SqlDataAdapter(sqlStr, sqlCnn)
         sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
         ' Always added, but the query only uses it when the " and ms=@ms" filter was appended
         ' above.
@@ -63,7 +64,7 @@ Public Class Phong
             cb_chuoi.ValueMember = "ms"
             cb_chuoi.DisplayMember = "name1"
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -272,16 +273,19 @@ Public Class Phong
     ''' </summary>
     Function creat_phong() As Boolean
 
+        Dim tran As SqlTransaction = Nothing
         Try
             sqlCnn = New SqlConnection(sqlconec)
             sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
             sqlCmd.Connection = sqlCnn
             sqlCnn.Open()
+            tran = sqlCnn.BeginTransaction()
+            sqlCmd.Transaction = tran
             Dim k As Integer
             Dim re As Integer
             Dim txt_phong_create As String
-            ' Each insert commits on its own. If one fails, the rooms already inserted stay and
-            ' the function returns False.
+            ' The inserts commit together. If one fails, none of them stay and the function
+            ' returns False.
             For k = 1 To 60
 
                 If tx_creat_name_default.TextLength > 0 Then
@@ -316,6 +320,7 @@ Public Class Phong
 
             Next
 
+            tran.Commit()
             ' Only the row count of the last insert is checked.
             If re > 0 Then
                 Return True
@@ -323,8 +328,10 @@ Public Class Phong
                 Return False
             End If
         Catch ex As Exception
-
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
+            MessageBox.Show(ex.Message)
         Finally
+            sqlCmd.Transaction = Nothing
             sqlCnn.Close()
             sqlAdap.Dispose()
             sqlCnn.Dispose()
