@@ -63,10 +63,11 @@ Partial Public Class QL_ban_hang
                                     ' Each ingredient gets back portions × amount per portion. For
                                     ' example, 3 portions of a recipe using 0.2 of an ingredient
                                     ' add 0.6.
-                                    sqlStr = "Update nguyenlieu set soluong = soluong + (" & tong1 * sothuc1 & ") where ms=@msnl"
+                                    sqlStr = "Update nguyenlieu set soluong = soluong + (@slnl) where ms=@msnl"
                                     sqlCmd.CommandText = sqlStr
                                     sqlCmd.CommandType = CommandType.Text
                                     sqlCmd.Parameters.Clear()
+                                    sqlCmd.Parameters.AddWithValue("@slnl", tong1 * sothuc1)
                                     sqlCmd.Parameters.AddWithValue("@msnl", dt.Rows(k).Item("msnl").ToString)
                                     Dim L As Integer = 0
                                     L = sqlCmd.ExecuteNonQuery()
@@ -102,6 +103,7 @@ Partial Public Class QL_ban_hang
                 bt_hattiep.Visible = False
                 ti_load_bill.Start()
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Lỗi!")
 
             Finally
                 ' Cleanup runs on success and after a caught error. The connection is closed and
