@@ -134,12 +134,11 @@ Partial Public Class QL_ban_hang
             sqlAdap.SelectCommand.Parameters.AddWithValue("@ms", lbl_ms_ban_chon.Text)
             sqlAdap.Fill(dt)
             If dt.Rows.Count > 0 Then
-                ' A NULL column gives an empty string, the Double conversion throws, and the rest
-                ' of this block is skipped.
-                sothuc2 = Format(dt.Rows(0)("tien_gio").ToString, "")
-                sothuc3 = Format(dt.Rows(0)("tien_phuthu").ToString, "")
-                sothuc4 = Format(dt.Rows(0)("tien_giamgia").ToString, "")
-                tong4 = Format(dt.Rows(0)("tongtien").ToString, "")
+                ' A NULL amount column is read as 0.
+                sothuc2 = Format(If(IsDBNull(dt.Rows(0)("tien_gio")), "0", dt.Rows(0)("tien_gio").ToString), "")
+                sothuc3 = Format(If(IsDBNull(dt.Rows(0)("tien_phuthu")), "0", dt.Rows(0)("tien_phuthu").ToString), "")
+                sothuc4 = Format(If(IsDBNull(dt.Rows(0)("tien_giamgia")), "0", dt.Rows(0)("tien_giamgia").ToString), "")
+                tong4 = Format(If(IsDBNull(dt.Rows(0)("tongtien")), "0", dt.Rows(0)("tongtien").ToString), "")
                 '-------------------
                 If sothuc2 > 999 Then
                     tx_tien_gio.Text = Format(sothuc2, "#,#")
@@ -175,6 +174,7 @@ Partial Public Class QL_ban_hang
                 lock_reviewer_text()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -262,7 +262,7 @@ Partial Public Class QL_ban_hang
                             Try
                                 ' The edited row is read through lbl_row_bill, which the
                                 ' MouseClick handler sets. It must point at the same row as
-                                ' e.RowIndex.
+                                ' e.RowIndex; CellBeginEdit also sets it for the edited row.
                                 sothuc1 = Format(gr_menu_goi.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value.ToString, "")
                                 If sothuc1 <> 0 Then
                                     gr_menu_goi.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value = Format(sothuc1, "#,#.#")
@@ -298,6 +298,16 @@ Partial Public Class QL_ban_hang
                     tonggia()
                 End If
             End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub gr_menu_goi_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles gr_menu_goi.CellBeginEdit
+        Try
+            lbl_row_bill.Text = e.RowIndex
+            lbl_mon_change.Text = gr_menu_goi.Rows(e.RowIndex).Cells(3).Value.ToString
+            lbl_ms_mon_chon_ban.Text = gr_menu_goi.Rows(e.RowIndex).Cells(8).Value.ToString
+            gia_default = Format(gr_menu_goi.Rows(e.RowIndex).Cells(5).Value.ToString, "")
         Catch ex As Exception
         End Try
     End Sub
@@ -376,6 +386,7 @@ Partial Public Class QL_ban_hang
                 tong5 = sothuc1 * tong4
                 update_bill_detail()
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
         End If
