@@ -168,6 +168,9 @@ Partial Public Class QL_ban_hang
                 sothuc1 = CDbl(Format(gr_menu_goi.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value.ToString, ""))
                 sothuc2 = CDbl(Format(gr_menu_goi.Rows(CInt(lbl_row_bill.Text)).Cells(6).Value.ToString, ""))
                 sothuc3 = CDbl(Format(tx_sl_them.Text, ""))
+                If sothuc3 >= sothuc2 Then
+                    Exit Sub
+                End If
                 ' The delta is negated so that update_bill_detail restores stock and treats the
                 ' change as a removal for history.
                 sl_mon_goi_thuc = -1 * sothuc3
