@@ -72,11 +72,11 @@ Partial Public Class QL_ban_hang
                     'kind
                     gr_thuchi.Rows(i).Cells(10).Value = Me.dt.Rows(i)("kind")
                 Next
-                ' Totals are recomputed only when rows came back. On an empty result the grid
-                ' stays cleared and the totals are left as they were.
-                tong_thuchi()
             End If
+            ' Totals are recomputed on every search, so an empty result refreshes them too.
+            tong_thuchi()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             ' Reached after an error too. Any error leaves the grid with the rows added before it,
             ' and the connection is still closed.
@@ -95,7 +95,7 @@ Partial Public Class QL_ban_hang
     End Sub
     ''' <summary>
     ''' Sets gt_km to the discount of an active promotion for the branch code in Form1.tx_ms_chuoi,
-    ''' or 0 when none matches. On an error gt_km keeps its earlier value.
+    ''' or 0 when none matches or when loading fails.
     ''' </summary>
     Private Sub Load_km()
         sqlStr = "Select * from khuyenmai where ms_chuoi=@ms_chuoi"
@@ -118,6 +118,8 @@ Partial Public Class QL_ban_hang
                 gt_km = 0
             End If
         Catch ex As Exception
+            gt_km = 0
+            MsgBox(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -172,8 +174,9 @@ Partial Public Class QL_ban_hang
         If FileIO.FileSystem.FileExists(Form1.PictureBox1.ImageLocation.ToString) Then
             Dim localFilename As String
             localFilename = Form1.PictureBox1.ImageLocation.ToString
-            Dim myImage As Image = System.Drawing.Image.FromFile(localFilename)
-            e.Graphics.DrawImage(myImage, 49, 5, 79, 79)
+            Using myImage As Image = System.Drawing.Image.FromFile(localFilename)
+                e.Graphics.DrawImage(myImage, 49, 5, 79, 79)
+            End Using
             vt_y = vt_y + 90
         Else
             vt_y = vt_y + 11
