@@ -3,8 +3,7 @@ Partial Public Class QL_ban_hang
     Inherits Form
 
     Private Sub tinh_tien_gio()
-        ' Any exception ends the method with no message, and tx_tien_gio.Text keeps its previous
-        ' value.
+        ' Any exception ends the method with a message, and tx_tien_gio.Text is cleared.
         Try
             ' Only the titles are cleared here. tien_kh and gio_kh for bands this call does not
             ' reach keep their earlier values.
@@ -19,8 +18,12 @@ Partial Public Class QL_ban_hang
                 sqlStr = "Select getdate()"
                 sqlCnn = New SqlConnection(sqlconec)
                 sqlCmd = New SqlCommand(sqlStr, sqlCnn)
-                sqlCnn.Open()
-                ti_ketthuc = sqlCmd.ExecuteScalar()
+                Try
+                    sqlCnn.Open()
+                    ti_ketthuc = sqlCmd.ExecuteScalar()
+                Finally
+                    sqlCnn.Close()
+                End Try
             End If
             Dim khoangcach As New TimeSpan
             Dim thoigian As Double
@@ -264,7 +267,8 @@ Partial Public Class QL_ban_hang
 
 
         Catch ex As Exception
-
+            tx_tien_gio.Text = ""
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
