@@ -314,6 +314,8 @@ Partial Public Class QL_ban_hang
             Dim rowsaffected As Integer = sqlCmd.ExecuteNonQuery()
             If rowsaffected > 0 Then Return True Else Return False
         Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
+            Return False
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -510,6 +512,8 @@ Partial Public Class QL_ban_hang
             Else : Search_mon.bt_in_ra.Enabled = False
             End If
         Catch ex As System.Exception
+            Search_mon.bt_in_ra.Enabled = False
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
