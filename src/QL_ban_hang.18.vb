@@ -103,6 +103,8 @@ Partial Public Class QL_ban_hang
                 Search_mon.bt_in_ra.Enabled = False
             End If
         Catch ex As Exception
+            gr_search_mon.Rows.Clear()
+            Search_mon.bt_in_ra.Enabled = False
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
