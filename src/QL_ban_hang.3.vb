@@ -171,6 +171,7 @@ Partial Public Class QL_ban_hang
                 Next
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -219,6 +220,7 @@ Partial Public Class QL_ban_hang
                 gr_nhapkho.Rows(gr_nhapkho.Rows.Count - 1).Cells(2).Style.ForeColor = Color.Green
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
