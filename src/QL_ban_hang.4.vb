@@ -45,15 +45,14 @@ Partial Public Class QL_ban_hang
                 lbl_query_bill.Text &= " and" & chuoi_date_bill
                 ' Bills with billhuy = 2 are never listed.
                 lbl_query_bill.Text &= " and ms_chuoi=N'" & Form1.tx_ms_chuoi.Text.Replace("'", "''") & "' and billhuy <>2"
-                ' The CONVERT style 103 match also requires the bill's calendar date to equal the
-                ' server's current date. Bills from the other side of midnight inside the 6h
-                ' window are therefore left out.
-                lbl_query_bill.Text &= " and ms_nv ='" & Form1.tx_ms_login.Text.Replace("'", "''") & "' and CONVERT(VARCHAR(10),batdau,103) = CONVERT(VARCHAR(10),GETDATE(),103) order by ms desc"
+                ' The 6h window above is the only date limit, so bills from both sides of
+                ' midnight inside it are listed.
+                lbl_query_bill.Text &= " and ms_nv ='" & Form1.tx_ms_login.Text.Replace("'", "''") & "' order by ms desc"
             Else
                 lbl_query_bill.Text = "Select * from bill1 where ms_company=N'" & Form1.tx_ms_company.Text.Replace("'", "''") & "'"
                 lbl_query_bill.Text &= " and" & chuoi_date_bill
                 lbl_query_bill.Text &= " and ms_chuoi=N'" & Form1.tx_ms_chuoi.Text.Replace("'", "''") & "' and billhuy <>2"
-                lbl_query_bill.Text &= " and CONVERT(VARCHAR(10),batdau,103) = CONVERT(VARCHAR(10),GETDATE(),103) order by ms desc"
+                lbl_query_bill.Text &= " order by ms desc"
                 'load toàn bộ nhân viên trong ngày
             End If
 
@@ -122,6 +121,7 @@ Partial Public Class QL_ban_hang
                 tong_bill()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -497,6 +497,7 @@ Partial Public Class QL_ban_hang
                 tong_thuchi()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         Finally
             sqlCnn.Close()
