@@ -5,6 +5,8 @@ Imports System.Drawing.Imaging
 Partial Public Class QL_ban_hang
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly font_tong_thuchi As New Font("Arial", 13, FontStyle.Bold)
+
     Private Sub tong_thuchi()
         sothuc1 = 0
         sothuc2 = 0
@@ -37,11 +39,11 @@ Partial Public Class QL_ban_hang
         ' Column 9 is not summed. The totals row copies the value from the last data row, so it
         ' matches whatever that row holds.
         gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(9).Value = gr_thuchi.Rows(gr_thuchi.Rows.Count - 2).Cells(9).Value
-        ' A new bold font is set on each totals cell on every call, so the totals row stands out
-        ' from the data rows.
-        gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(5).Style.Font = New Font("Arial", 13, FontStyle.Bold)
-        gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(8).Style.Font = New Font("Arial", 13, FontStyle.Bold)
-        gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(9).Style.Font = New Font("Arial", 13, FontStyle.Bold)
+        ' One shared bold font is set on each totals cell on every call, so the totals row stands
+        ' out from the data rows.
+        gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(5).Style.Font = font_tong_thuchi
+        gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(8).Style.Font = font_tong_thuchi
+        gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(9).Style.Font = font_tong_thuchi
         gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(5).Style.ForeColor = Color.Green
         gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(8).Style.ForeColor = Color.Blue
         gr_thuchi.Rows(gr_thuchi.Rows.Count - 1).Cells(9).Style.ForeColor = Color.Red
@@ -124,18 +126,18 @@ Partial Public Class QL_ban_hang
         End If
     End Sub
     ''' <summary>
-    ''' KeyData includes modifier bits, so Shift+F1 or Ctrl+F2 match none of these. The function
-    ''' always returns False, so the key still goes on to normal processing after the menu item
-    ''' runs.
+    ''' KeyData includes modifier bits, so Shift+F1 or Ctrl+F2 match none of these. A matched key
+    ''' returns True after the menu item runs; any other key goes on to normal processing.
     ''' </summary>
     Protected NotOverridable Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal KeyData As System.Windows.Forms.Keys) As Boolean
-        If KeyData = Keys.F1 Then mm_search_sp_dv_da_ban.PerformClick()
-        If KeyData = Keys.F2 Then mm_tim_bill.PerformClick()
-        If KeyData = Keys.F3 Then mm_search_thuchi.PerformClick()
-        If KeyData = Keys.F4 Then mm_creat_kh.PerformClick()
-        If KeyData = Keys.F5 Then mm_them_nhom.PerformClick()
-        If KeyData = Keys.F6 Then mm_tao_hang_moi.PerformClick()
-        If KeyData = Keys.F7 Then mm_nhapkho_nl.PerformClick()
+        If KeyData = Keys.F1 Then mm_search_sp_dv_da_ban.PerformClick() : Return True
+        If KeyData = Keys.F2 Then mm_tim_bill.PerformClick() : Return True
+        If KeyData = Keys.F3 Then mm_search_thuchi.PerformClick() : Return True
+        If KeyData = Keys.F4 Then mm_creat_kh.PerformClick() : Return True
+        If KeyData = Keys.F5 Then mm_them_nhom.PerformClick() : Return True
+        If KeyData = Keys.F6 Then mm_tao_hang_moi.PerformClick() : Return True
+        If KeyData = Keys.F7 Then mm_nhapkho_nl.PerformClick() : Return True
+        Return MyBase.ProcessCmdKey(msg, KeyData)
     End Function
     Private Sub mm_hdsd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mm_hdsd.Click
         Process.Start("http://www.teldeza.example/huong-dan-su-dung-phan-mem-quan-ly-khach-san-va-chuoi-khach-san-hotel-va-chuoi-hotel-teldeza-hotel-keyw-keyn-12")
