@@ -137,8 +137,8 @@ Partial Public Class QL_ban_hang
         sqlCnn = New SqlConnection(sqlconec)
         sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
         sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_ban", lbl_ms_ban_chon.Text)
-        ' Grid and table are cleared before the query runs. Errors are swallowed below, so a
-        ' failed load leaves the grid empty or part-filled with no message.
+        ' Grid and table are cleared before the query runs. Errors are shown in a message below,
+        ' and a failed load leaves the grid empty or part-filled.
         gr_menu_goi.Rows.Clear()
         dt.Clear()
         Try
@@ -201,6 +201,7 @@ Partial Public Class QL_ban_hang
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         Finally
             ' The adapter and connection are made again on each call and disposed here, even after
@@ -217,7 +218,7 @@ Partial Public Class QL_ban_hang
         ' Company and branch text are put straight into the SQL, so single quotes are doubled, and
         ' N'' keeps Vietnamese text as Unicode.
         Load_menu_all_store("Select * from hang where ms_company=N'" & Replace(Form1.tx_ms_company.Text, "'", "''") & "' and ms_chuoi=N'" & Replace(Form1.tx_ms_chuoi.Text, "'", "''") & "' order by nhom asc")
-        ' These run even if the product load failed, because that load swallows its errors.
+        ' These run even if the product load failed, because that load shows its errors without rethrowing.
         Load_menu_nhom_click_fast()
         Load_menu_nhom_kho_click_fast()
     End Sub
@@ -234,6 +235,7 @@ Partial Public Class QL_ban_hang
             sqlAdap.Fill(dt_search_fast)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         Finally
             sqlCnn.Close()
