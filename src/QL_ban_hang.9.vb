@@ -70,7 +70,7 @@ Partial Public Class QL_ban_hang
                 Next
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -141,8 +141,11 @@ Partial Public Class QL_ban_hang
             ' tien_tratruoc is reset first because mo_ban writes it into the new bill row.
             ' set_for_on runs after mo_ban because it reads bolen_billhuy, which mo_ban sets on
             ' success.
+            lbl_ms_ban_chon.Text = ""
             mo_ban()
-            set_for_on()
+            If lbl_ms_ban_chon.Text <> "" Then
+                set_for_on()
+            End If
             If bolen_review = True Then
                 bolen_review = False
                 lock_reviewer_text()
@@ -198,7 +201,7 @@ Partial Public Class QL_ban_hang
                 'du lieu khong dung
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -251,6 +254,7 @@ Partial Public Class QL_ban_hang
             sqlCmd.Connection = sqlCnn
             Try
                 Dim ex, i As Integer
+                Dim sl_nl As Double
                 ' lbl_ms_dong_menu_chon holds a grid row index as text and is converted implicitly
                 ' when used as an index. Load_menu resets it to 0.
                 If grv_menu.Rows(lbl_ms_dong_menu_chon.Text).Cells(6).Value.ToString <> "" Then
@@ -294,14 +298,15 @@ Partial Public Class QL_ban_hang
                         sqlAdap.Fill(dt)
                         If dt.Rows.Count > 0 Then
                             For i = 0 To dt.Rows.Count - 1
-                                ' From here sothuc1 holds ingredient quantities, not the item
+                                ' sl_nl holds ingredient quantities, so sothuc1 keeps the item
                                 ' price read above.
-                                sothuc1 = Format(dt.Rows(i).Item("soluongnl").ToString, "")
-                                sqlStr = "Update nguyenlieu set soluong = soluong - (" & sothuc1 & ")" & _
+                                sl_nl = Format(dt.Rows(i).Item("soluongnl").ToString, "")
+                                sqlStr = "Update nguyenlieu set soluong = soluong - (@sl)" & _
                                 " where ms=@ms"
                                 sqlCmd.CommandText = sqlStr
                                 sqlCmd.CommandType = CommandType.Text
                                 sqlCmd.Parameters.Clear()
+                                sqlCmd.Parameters.AddWithValue("@sl", sl_nl)
                                 sqlCmd.Parameters.AddWithValue("@ms", dt.Rows(i).Item("msnl").ToString)
                                 ex = sqlCmd.ExecuteNonQuery()
                             Next
@@ -348,7 +353,7 @@ Partial Public Class QL_ban_hang
                     lbl_ms_mon_chon_ban.Text = gr_menu_goi.Rows(ex).Cells(8).Value.ToString
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             Finally
                 sqlCnn.Close()
                 sqlCmd.Dispose()
