@@ -139,7 +139,7 @@ Partial Public Class QL_ban_hang
                 pr_hoa_don.grv_bill.ClearSelection()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub Load_set_print()
@@ -198,7 +198,7 @@ Partial Public Class QL_ban_hang
                 load_ban_chon()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
@@ -285,7 +285,8 @@ Partial Public Class QL_ban_hang
                 tong_bill()
             End If
         Catch ex As Exception
-
+            grv_bill.Rows.Clear()
+            MsgBox(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
