@@ -9,6 +9,7 @@ Imports System.Data.SqlClient
 Public Class Re_open
     Dim sqlStr As String = "", sqlCnn As New SqlClient.SqlConnection, sqlCmd As New SqlClient.SqlCommand, sqlAdap As New SqlClient.SqlDataAdapter, dt As New DataTable
     Dim sqlconec As String
+    Dim loi_csdl As String = ""
 
     Private Sub bt_dong_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_dong.Click
         Me.Close()
@@ -22,6 +23,10 @@ Public Class Re_open
             MessageBox.Show("Đã mở lại " & s)
             Exit Sub
         End If
+        If loi_csdl <> "" Then
+            MessageBox.Show(loi_csdl)
+            Exit Sub
+        End If
         MessageBox.Show("Có thể phòng này đang có khách. Vui lòng chọn phòng khác.")
     End Sub
     ''' <summary>
@@ -30,6 +35,7 @@ Public Class Re_open
     ''' are caught and the default False is returned.
     ''' </summary>
     Function check_ban() As Boolean
+        loi_csdl = ""
         sqlCnn = New SqlClient.SqlConnection(sqlconec)
         sqlCmd.Connection = sqlCnn
         Try
@@ -91,7 +97,7 @@ Public Class Re_open
             check_ban = False
 
         Catch ex As Exception
-
+            loi_csdl = ex.Message
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
