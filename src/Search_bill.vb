@@ -120,6 +120,7 @@ Public Class Search_bill
             combx_chuoi.DisplayMember = "name1"
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         Finally
             cn.Close()
@@ -157,6 +158,7 @@ Public Class Search_bill
             combox_nv.ValueMember = "ms"
             combox_nv.DisplayMember = "name"
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         Finally
             cn.Close()
@@ -230,8 +232,13 @@ Public Class Search_bill
         sqlCmd.Connection = sqlCnn
         sqlCmd.CommandText = query
         sqlCmd.CommandType = CommandType.Text
-        sqlCnn.Open()
-        count = sqlCmd.ExecuteNonQuery()
+        Try
+            sqlCnn.Open()
+            count = sqlCmd.ExecuteNonQuery()
+        Finally
+            sqlCnn.Close()
+            sqlCnn.Dispose()
+        End Try
 
         ' A count of zero is reported as a failure even when no cancelled bill matched the
         ' filters.
