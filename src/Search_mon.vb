@@ -320,6 +320,7 @@ Public Class Search_mon
         If (FileIO.FileSystem.FileExists(Form1.PictureBox1.ImageLocation.ToString) = True) Then
             Dim img1 As Image = System.Drawing.Image.FromFile(Form1.PictureBox1.ImageLocation.ToString)
             e.Graphics.DrawImage(img1, 49, 5, 79, 79)
+            img1.Dispose()
             dis_vertical += 90
         Else
             dis_vertical += 11
@@ -417,6 +418,7 @@ Public Class Search_mon
         If (FileIO.FileSystem.FileExists(Form1.PictureBox1.ImageLocation.ToString) = True) Then
             Dim img1 As Image = System.Drawing.Image.FromFile(Form1.PictureBox1.ImageLocation.ToString)
             e.Graphics.DrawImage(img1, 79, 5, 79, 79)
+            img1.Dispose()
             dis_vertical += 90
         Else
             dis_vertical += 11
@@ -513,6 +515,7 @@ Public Class Search_mon
         If (FileIO.FileSystem.FileExists(Form1.PictureBox1.ImageLocation.ToString) = True) Then
             Dim img1 As Image = System.Drawing.Image.FromFile(Form1.PictureBox1.ImageLocation.ToString)
             e.Graphics.DrawImage(img1, i1 + 15, 0, 90, 90)
+            img1.Dispose()
         End If
         dis_vertical += 15
         '----------header Ten chuoi, hang, dia chi, hotline
@@ -628,7 +631,7 @@ Public Class Search_mon
         Else
             Dim so_ky_tu As Integer = 70
             For i As Integer = 70 To 78
-                If kt = True Then
+                If kt = True AndAlso so_ky_tu < teninnhap.Length Then
                     ch = teninnhap.Substring(so_ky_tu, 1)
                     If ch = " " Then
                         tenin1 = teninnhap.Substring(0, so_ky_tu)
