@@ -32,10 +32,10 @@ Public Class Search_nhapkho
         Dim bol_add As Boolean = False
 
         If cb_date.Checked = True Then
-            sqlquer = sqlquer & " batdau >='" & pas_date_1 & "'"
+            sqlquer = sqlquer & " batdau >='" & pas_date_1.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             ' Subtracting a day from batdau makes the upper bound inclusive of the whole "To" day:
             ' with To = 10th, a receipt stamped at 00:00 on the 11th still matches.
-            sqlquer = sqlquer & " and DateAdd(dd,-1,batdau) <='" & pas_date_2 & "' and"
+            sqlquer = sqlquer & " and DateAdd(dd,-1,batdau) <='" & pas_date_2.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and"
         End If
         If cb_chuoi.Checked = True Then
             ' SelectedValue is the branch "ms", not its display name.
@@ -69,7 +69,7 @@ Public Class Search_nhapkho
             combx_chuoi.ValueMember = "ms"
             combx_chuoi.DisplayMember = "name1"
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
