@@ -58,6 +58,7 @@ Public Class Search_thuchi
             combx_chuoi.ValueMember = "ms"
             combx_chuoi.DisplayMember = "name1"
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -81,10 +82,10 @@ Public Class Search_thuchi
 
         If cb_date.Checked = True Then
 
-            que = que & " thoigian >='" & date1 & "'"
+            que = que & " thoigian >='" & date1.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             ' Subtracting a day keeps the whole end date: with date2 = the 5th, a record at 18:00
             ' on the 5th becomes 18:00 on the 4th and still matches.
-            que = que & " and DateAdd(dd,-1,thoigian) <='" & date2 & "' and"
+            que = que & " and DateAdd(dd,-1,thoigian) <='" & date2.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and"
         End If
 
         If cb_thu_chi.Checked = True Then
