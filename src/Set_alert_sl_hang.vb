@@ -40,6 +40,7 @@ Public Class Set_alert_sl_hang
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
