@@ -72,6 +72,7 @@ Public Class Set_print
                 Call set_info()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -163,6 +164,7 @@ Public Class Set_print
                 MessageBox.Show("Set thất bại.")
             End If
         Catch ex As Exception
+            MessageBox.Show("Set thất bại." & vbCrLf & ex.Message)
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()
