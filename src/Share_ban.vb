@@ -8,10 +8,11 @@ Public Class Share_ban
     Dim dt As New DataTable
     Dim sqlconec As String
     Dim compair As String
+    Dim share_ok As Boolean
     Private Sub Share_ban_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         sqlconec = Form1.tx_sql.Text
         Load_phong()
-        cb_ban_to.SelectedIndex = 0
+        If cb_ban_to.Items.Count > 0 Then cb_ban_to.SelectedIndex = 0
         lbl_ms_bill.Text = QL_ban_hang.lbl_ms_ban_chon.Text
         lbl_ban_from.Text = QL_ban_hang.lbl_banchon.Text
         Load_bill()
@@ -95,9 +96,13 @@ Public Class Share_ban
     Private Sub bt_dongy_Click(sender As Object, e As EventArgs) Handles bt_dongy.Click
         If lbl_ban_from.Text = cb_ban_to.Text Then
             MessageBox.Show("Vui lòng chọn phòng khác.")
+        ElseIf grv_ban_share.Rows.Count < 2 Then
+            MessageBox.Show("Vui lòng chọn món cần tách.")
         Else
             If check_ban() Then
                 MessageBox.Show("Phòng này đang có khách. Vui lòng chọn phòng khác.")
+            ElseIf Not share_ok Then
+                MessageBox.Show("Tách phòng không thành công.")
             Else
                 Dim ban1 As String = lbl_ban_from.Text
                 Dim ban2 As String = cb_ban_to.Text
@@ -109,6 +114,8 @@ Public Class Share_ban
     Public Function check_ban() As Boolean
         sqlCnn = New SqlConnection(sqlconec)
         sqlCmd.Connection = sqlCnn
+        share_ok = False
+        Dim tran As SqlTransaction = Nothing
         Try
             Dim i As Integer
             sqlStr = "Select top 1 * from bill1 where vt_ban = @vt_ban and ms_company=@ms_company "
@@ -123,6 +130,8 @@ Public Class Share_ban
             If dt.Rows.Count > 0 Then
                 Return True
             Else
+                tran = sqlCnn.BeginTransaction()
+                sqlCmd.Transaction = tran
                 sqlStr = "Insert into bill1 (name_ban,nv,tien,tien_gio,tien_phuthu,tien_giamgia,tongtien,trangthai,batdau,ketthuc,ms_nv,ms_company,vt_ban,ms_chuoi) "
                 sqlStr &= "Values(@name_ban,"
                 sqlStr &= "@nv,N'" & 0 & "',N'" & 0 & "',N'" & 0 & "',N'" & 0 & "',N'" & 0 & "',N'" & 1 & "',"
@@ -143,6 +152,7 @@ Public Class Share_ban
                     sqlStr &= "1' and ms_company=@ms_company and ms_chuoi=@ms_chuoi"
                     dt.Clear()
                     sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
+                    sqlAdap.SelectCommand.Transaction = tran
                     sqlAdap.SelectCommand.Parameters.AddWithValue("@vt_ban", CStr(cb_ban_to.SelectedIndex + 1))
                     sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
                     sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", Form1.tx_ms_chuoi.Text)
@@ -158,6 +168,8 @@ Public Class Share_ban
                         sqlCmd.CommandType = CommandType.Text
                         i = sqlCmd.ExecuteNonQuery()
                         If i > 0 Then
+                            tran.Commit()
+                            share_ok = True
                             QL_ban_hang.lbl_vi_tri_ban_tam2.Text = cb_ban_to.SelectedIndex + 1
                             QL_ban_hang.ti_bat_sang.Start()
                             QL_ban_hang.ti_load_onlybill.Start()
@@ -168,6 +180,7 @@ Public Class Share_ban
             End If
         Catch ex As Exception
         Finally
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             sqlCnn.Close()
             sqlCmd.Dispose()
             sqlAdap.Dispose()
