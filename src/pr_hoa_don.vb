@@ -38,8 +38,8 @@ Public Class pr_hoa_don
         lbl_giora.Text = QL_ban_hang.lbl_gioketthuc.Text
         Try
             If (QL_ban_hang.tx_kh_dua.Text <> "" And QL_ban_hang.tx_kh_dua.Text <> "0") Then
-                ' A non-numeric entry throws here and the empty Catch skips the rest of the block,
-                ' so the remaining amounts stay 0.
+                ' A non-numeric entry throws here and the Catch shows the error and skips the rest
+                ' of the block, so the remaining amounts stay 0.
                 kh_dua = Format(QL_ban_hang.tx_kh_dua.Text)
                 ' Only the amount given is scaled by 1000, e.g. "50" becomes 50000. Thối lại is
                 ' used as typed.
@@ -51,6 +51,7 @@ Public Class pr_hoa_don
                 thoilai = Format(QL_ban_hang.tx_thoi_lai.Text)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -134,8 +135,9 @@ Public Class pr_hoa_don
 
         ' The logo is drawn only when the recorded path still exists on disk at print time.
         If PictureBox1.ImageLocation IsNot Nothing AndAlso FileIO.FileSystem.FileExists(PictureBox1.ImageLocation.ToString()) Then
-            Dim returnImage As Image = Image.FromFile(PictureBox1.ImageLocation.ToString)
-            e.Graphics.DrawImage(returnImage, 20, 20, 90, 90)
+            Using returnImage As Image = Image.FromFile(PictureBox1.ImageLocation.ToString)
+                e.Graphics.DrawImage(returnImage, 20, 20, 90, 90)
+            End Using
         End If
 
         ' Of the header, only the Label1, Label5 and Label6 lines are printed. The name2, tax and
@@ -387,8 +389,9 @@ Public Class pr_hoa_don
         rightAlign.Alignment = StringAlignment.Far
 
         If PictureBox1.ImageLocation IsNot Nothing AndAlso FileIO.FileSystem.FileExists(PictureBox1.ImageLocation.ToString()) Then
-            Dim returnImage As Image = Image.FromFile(PictureBox1.ImageLocation.ToString)
-            e.Graphics.DrawImage(returnImage, const_thay_doi + 20, 20, 90, 90)
+            Using returnImage As Image = Image.FromFile(PictureBox1.ImageLocation.ToString)
+                e.Graphics.DrawImage(returnImage, const_thay_doi + 20, 20, 90, 90)
+            End Using
         End If
 
         e.Graphics.DrawString(Label1.Text, font15_bold, Brushes.Black, const_thay_doi + 130, const_y)
@@ -498,12 +501,12 @@ Public Class pr_hoa_don
                         tienthoi = thoilai
                     End If
                     e.Graphics.DrawString(Mid("Khách đưa", 1, 13), font12_b, Brushes.Black, const_line_center, const_y)
-                    ' The amount-given and change values stay right-aligned at x=538, as in the
-                    ' normal layout. They do not move with the table.
-                    e.Graphics.DrawString(tiendu + " VNĐ", font12_b, Brushes.Black, 538, const_y, rightAlign)
+                    ' The amount-given and change values are right-aligned at x=538 as in the
+                    ' normal layout, shifted by const_line so they move with the table.
+                    e.Graphics.DrawString(tiendu + " VNĐ", font12_b, Brushes.Black, 538 + const_line, const_y, rightAlign)
                     const_y += 25
                     e.Graphics.DrawString(Mid("Thối lại", 1, 13), font12_b, Brushes.Black, const_line_center, const_y)
-                    e.Graphics.DrawString(tienthoi + " VNĐ", font12_b, Brushes.Black, 538, const_y, rightAlign)
+                    e.Graphics.DrawString(tienthoi + " VNĐ", font12_b, Brushes.Black, 538 + const_line, const_y, rightAlign)
                     const_y += 25
                 End If
                 Pen1 = New Point(const_thay_doi, const_y + 2)
@@ -566,6 +569,7 @@ Public Class pr_hoa_don
             If sSoTien.Equals("") Then Exit Do
         Loop
 
+        If TienBangChu = "" Then TienBangChu = "không "
         ' Upper-cases only the first letter of the finished text.
         sTienTo = UCase(Strings.Left(TienBangChu, 1))
         Return sTienTo & Strings.Right(TienBangChu, Len(TienBangChu) - 1)
