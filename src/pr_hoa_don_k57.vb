@@ -88,6 +88,7 @@ Public Class pr_hoa_don_k57
             ' Reached only if Print returns without throwing. Otherwise the form stays open.
             Me.Close()
         Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -130,6 +131,7 @@ Public Class pr_hoa_don_k57
             Dim im As System.Drawing.Image
             im = System.Drawing.Image.FromFile(PictureBox1.ImageLocation.ToString)
             e.Graphics.DrawImage(im, 79, 5, 79, 79)
+            im.Dispose()
             m80_top = m80_top + 90
         Else
             m80_top = m80_top + 11
@@ -237,6 +239,7 @@ Public Class pr_hoa_don_k57
             Dim im As System.Drawing.Image
             im = System.Drawing.Image.FromFile(PictureBox1.ImageLocation.ToString)
             e.Graphics.DrawImage(im, 79, 5, 79, 79)
+            im.Dispose()
             m57_top = m57_top + 90
         Else
             m57_top = m57_top + 11
