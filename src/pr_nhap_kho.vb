@@ -90,8 +90,9 @@ Public Class pr_nhap_kho
 
         ' The logo is scaled into a 90 by 90 box at (20, 20), beside the header text at x 130.
         If (FileIO.FileSystem.FileExists(Me.PictureBox1.ImageLocation.ToString)) Then
-            Dim Image As Image = Image.FromFile((Me.PictureBox1.ImageLocation.ToString))
-            e.Graphics.DrawImage(Image, 20, 20, 90, 90)
+            Using Image As Image = Image.FromFile((Me.PictureBox1.ImageLocation.ToString))
+                e.Graphics.DrawImage(Image, 20, 20, 90, 90)
+            End Using
         End If
         e.Graphics.DrawString(Label1.Text, f11b, Brushes.Black, 130, c_Total)
         c_Total += 25
@@ -212,6 +213,15 @@ Public Class pr_nhap_kho
         Dim p112 As New Point(15, c_Total)
         Dim p114 As New Point(535, c_Total)
         e.Graphics.DrawLine(bo_ko_dau, p112, p114)
+        f10.Dispose()
+        f10b.Dispose()
+        f10i.Dispose()
+        f11b.Dispose()
+        FontBold9.Dispose()
+        FontBold11.Dispose()
+        bor.Dispose()
+        bo_ko_dau.Dispose()
+        objformat.Dispose()
     End Sub
 
     Private Sub print_now_center_PrintPage(sender As Object, e As PrintPageEventArgs) Handles print_now_center.PrintPage
@@ -238,8 +248,9 @@ Public Class pr_nhap_kho
         objformat.Alignment = StringAlignment.Center
 
         If (FileIO.FileSystem.FileExists(Me.PictureBox1.ImageLocation.ToString)) Then
-            Dim Image As Image = Image.FromFile((Me.PictureBox1.ImageLocation.ToString))
-            e.Graphics.DrawImage(Image, 20 + center_andsideu, 20, 90, 90)
+            Using Image As Image = Image.FromFile((Me.PictureBox1.ImageLocation.ToString))
+                e.Graphics.DrawImage(Image, 20 + center_andsideu, 20, 90, 90)
+            End Using
         End If
         e.Graphics.DrawString(Label1.Text, f11b, Brushes.Black, 130 + center_andsideu, c_Total)
         c_Total += 25
