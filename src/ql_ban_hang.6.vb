@@ -195,8 +195,8 @@ Partial Public Class QL_ban_hang
                 Else
                     tx_tong_tien.Text = tong4
                 End If
-                ' batdau and ketthuc must hold dates. A failure here is swallowed by the empty
-                ' Catch, so the button states below are not updated.
+                ' batdau and ketthuc must hold dates. A failure here jumps to the Catch, so the
+                ' button states below are not updated.
                 ti_batdau = CDate(dt.Rows(0)("batdau"))
                 ti_ketthuc = CDate(dt.Rows(0)("ketthuc"))
                 ' Shows the start time as the time, then " - ", then day/month/year.
@@ -249,6 +249,8 @@ Partial Public Class QL_ban_hang
                 tamtinh_bolen = 0
             End If
         Catch ex As Exception
+            bolen = False
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         Finally
             ' Connection, command, adapter and table are shared form fields. They are released
             ' here whether or not the query succeeded.
@@ -259,8 +261,8 @@ Partial Public Class QL_ban_hang
             sqlCnn.Dispose()
         End Try
 
-        ' bolen is assigned only inside the Try above. If the query fails before that point, it
-        ' keeps its value from the last selection.
+        ' bolen is assigned inside the Try above. If the query fails, it is set to False in the
+        ' Catch.
         If bolen Then
             If bolen_review = True Then
                 bolen_review = False
@@ -329,6 +331,7 @@ Partial Public Class QL_ban_hang
                 Next
             End If
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
