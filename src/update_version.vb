@@ -13,6 +13,7 @@ Public Class update_version
           rf = Process.GetProcessesByName("dravedex_update").ToArray()
           For Each pe In rf
             pe.Kill()
+            pe.WaitForExit()
           Next
         Catch
         End Try
@@ -23,6 +24,8 @@ Public Class update_version
       Application.Exit()
 
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
+      Me.Close()
     End Try
 
   End Sub

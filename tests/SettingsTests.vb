@@ -327,7 +327,8 @@ Public Class SettingsTests
             ' Agreeing downloads the setup under the name the program gives it in its folder.
             Dim download As String = IO.Path.GetDirectoryName(GetType(Form1).Assembly.Location) & "\dravedex_update.exe"
             program.Run(Sub() Forms.QL_ban_hang.mm_infoversion.PerformClick())
-            program.WaitUntil(Function() Forms.update_version.Visible)
+            ' Mono's Shell cannot start it: the update window shows the error and closes.
+            program.WaitUntil(Function() program.Shown("File not found."))
             Assert.Equal("setup", IO.File.ReadAllText(download))
             Assert.True(program.Shown("Đã có phiên bản mới Version - 1.6.0.3  !: Hãy nâng cấp"))
             program.Dispose()
