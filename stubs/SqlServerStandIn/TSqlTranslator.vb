@@ -1,9 +1,9 @@
 ' Part of the SQL Server stand-in: turns the T-SQL that the program sends into statements that
 ' SQLite runs with the same meaning. Only what the program uses and SQLite lacks is rewritten:
 ' N'...' literals, TOP n, INSERT without INTO, ISNULL, LEN, GETDATE() + n, CONVERT(type, x, style),
-' the date part of DATEADD/DATEDIFF, + joining text, dates written as 'MM/dd/yyyy HH:mm:ss' text,
-' and in CREATE TABLE the identity key and the collations that compare text without case and
-' datetime text as dates.
+' the date part of DATEADD/DATEDIFF, + joining text, dates written as 'MM/dd/yyyy HH:mm:ss' or
+' 'yyyyMMdd' text, and in CREATE TABLE the identity key and the collations that compare text
+' without case and datetime text as dates.
 
 Public Enum TdsCommand As UShort
     OtherCommand = 0
@@ -151,11 +151,13 @@ Public Module TSqlTranslator
     ''' <summary>
     ''' Text in the form 'MM/dd/yyyy[ HH:mm[:ss]][ AM|PM]' (SQL Server's month-day-year reading
     ''' for us_english) is rewritten to 'yyyy-MM-dd HH:mm:ss.fff', the form datetime values are kept
-    ''' in, so that it compares with them as SQL Server compares it once converted.
+    ''' in, so that it compares with them as SQL Server compares it once converted. So is the
+    ''' unseparated 'yyyyMMdd', which SQL Server reads whatever its date format.
     ''' </summary>
     Public Function NormalizeDateText(text As String) As String
-        If Not Regex.IsMatch(text, "^\s*\d{1,2}/\d{1,2}/\d{4}(\s+\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AaPp][Mm])?)?\s*$") Then Return text
         Dim value As DateTime
+        If Regex.IsMatch(text, "^\d{8}$") AndAlso DateTime.TryParseExact(text, "yyyyMMdd", CultureInfo.InvariantCulture, DateTimeStyles.None, value) Then Return TSqlFunctions.FormatDate(value)
+        If Not Regex.IsMatch(text, "^\s*\d{1,2}/\d{1,2}/\d{4}(\s+\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AaPp][Mm])?)?\s*$") Then Return text
         If TSqlFunctions.TryParseDate(text, value) Then Return TSqlFunctions.FormatDate(value)
         Return text
     End Function
