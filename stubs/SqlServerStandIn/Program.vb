@@ -43,7 +43,10 @@ Public Class StatementResult
     Public ErrorMessage As String
 End Class
 
-''' <summary>The SQLite database behind the server; one statement runs at a time.</summary>
+''' <summary>
+''' The SQLite database behind the server; one statement runs at a time, and while a connection
+''' holds a transaction only that connection's statements run.
+''' </summary>
 Public Class Database
     Private ReadOnly connection As SqliteConnection
     Private ReadOnly gate As New Object
@@ -60,6 +63,17 @@ Public Class Database
                 Next
             Next
         End If
+    End Sub
+
+    ''' <summary>Begins a transaction, held by the calling connection's thread until it ends.</summary>
+    Public Sub BeginTransaction()
+        Threading.Monitor.Enter(gate)
+        Run(New TranslatedStatement With {.Text = "BEGIN"}, New List(Of Parameter))
+    End Sub
+
+    Public Sub EndTransaction(commit As Boolean)
+        Run(New TranslatedStatement With {.Text = If(commit, "COMMIT", "ROLLBACK")}, New List(Of Parameter))
+        Threading.Monitor.Exit(gate)
     End Sub
 
     ''' <summary>Runs each statement of a batch in turn and stops at the first that fails.</summary>

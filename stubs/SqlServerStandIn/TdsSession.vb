@@ -22,6 +22,9 @@ Public Class TdsSession
     Private ReadOnly stream As NetworkStream
     Private ReadOnly store As Database
     Private packetSize As Integer = 4096
+    ' The descriptor of this connection's open transaction, 0 when there is none.
+    Private transaction As Long
+    Private Shared lastTransaction As Long
 
     Public Sub New(client As TcpClient, store As Database)
         Me.client = client
@@ -41,12 +44,13 @@ Public Class TdsSession
                     Case BatchMessage : Send(BatchReply(payload))
                     Case RpcMessage : Send(RpcReply(payload))
                     Case AttentionMessage : Send(Done(&HFD, DoneAttention, 0, 0))
-                    Case TransactionMessage : Send(Done(&HFD, 0, 0, 0))
+                    Case TransactionMessage : Send(TransactionReply(payload))
                 End Select
             Loop
         Catch ex As IOException
         Catch ex As SocketException
         Finally
+            If transaction <> 0 Then store.EndTransaction(False)
             client.Close()
         End Try
     End Sub
@@ -180,6 +184,35 @@ Public Class TdsSession
             Return Results({New StatementResult With {.ErrorMessage = "Could not find stored procedure '" & procedure & "'."}}.ToList(), True)
         End If
         Return Results(store.Execute(CStr(values(0).Value), values.Skip(2).ToList()), True)
+    End Function
+
+    ''' <summary>
+    ''' A transaction manager request: begin (5), commit (7) or rollback (8) a local transaction.
+    ''' The ENVCHANGE that answers it gives the client the transaction's descriptor, or ends it.
+    ''' </summary>
+    Private Function TransactionReply(payload() As Byte) As Byte()
+        Dim request As UShort = BitConverter.ToUInt16(payload, SkipAllHeaders(payload))
+        Dim reply As New TokenWriter
+        If request = 5 AndAlso transaction = 0 Then
+            store.BeginTransaction()
+            transaction = Threading.Interlocked.Increment(lastTransaction)
+            reply.EnvChangeBytes(8, BitConverter.GetBytes(transaction))
+        ElseIf (request = 7 OrElse request = 8) AndAlso transaction <> 0 Then
+            store.EndTransaction(request = 7)
+            reply.Byte1(&HE3)
+            reply.UShort2(11)
+            reply.Byte1(CByte(If(request = 7, 9, 10)))
+            reply.Byte1(0)
+            reply.Byte1(8)
+            reply.Bytes(BitConverter.GetBytes(transaction))
+            transaction = 0
+        Else
+            reply.ErrorToken("The transaction request " & request & " is not supported here.")
+            reply.Bytes(Done(&HFD, DoneError, 0, 0))
+            Return reply.ToArray()
+        End If
+        reply.Bytes(Done(&HFD, 0, 0, 0))
+        Return reply.ToArray()
     End Function
 
     ' ---- replies ----
