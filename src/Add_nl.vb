@@ -351,7 +351,7 @@ Public Class Add_nl
     ''' </summary>
     Private Sub bt_change_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_change.Click
         Try
-            If bolen_added_code = True And num_add_code <> 0 Then
+            If bolen_added_code = True And num_add_code <> 0 And tx_code.Text.Length > num_add_code Then
                 tx_code.Text = tx_code.Text.Substring(num_add_code, tx_code.Text.Length - num_add_code)
             End If
 

@@ -68,9 +68,9 @@ Public Class Tao_hang_moi
     Private Sub bt_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_add.Click
         Try
             ' Keeps only the text after the first num_add_code characters. For example, with
-            ' num_add_code = 4 and tx_code = "ABCD5678", the result is "5678". If num_add_code is
-            ' larger than the text, Substring throws and the empty Catch ends the click.
-            If bolen_added_code = True And num_add_code <> 0 Then
+            ' num_add_code = 4 and tx_code = "ABCD5678", the result is "5678". If nothing was
+            ' added after those characters, the text is kept as it is.
+            If bolen_added_code = True And num_add_code <> 0 And tx_code.Text.Length > num_add_code Then
                 Me.tx_code.Text = tx_code.Text.Substring(num_add_code, tx_code.Text.Length - num_add_code)
             End If
 
@@ -101,6 +101,7 @@ Public Class Tao_hang_moi
                 pb_logo.ImageLocation = ""
                 tx_code_hang.Clear()
                 tx_code.Clear()
+                lbl_ms_hang.Text = ""
                 MessageBox.Show("Thêm SP dịch vụ mới thành công.")
             Else
                 MessageBox.Show("Thêm SP dịch vụ mới thất bại.")
@@ -112,8 +113,8 @@ Public Class Tao_hang_moi
     End Sub
     ''' <summary>
     ''' Returns True when the barcode already exists in this company and chain, and loads that item
-    ''' into the form. An empty barcode is never checked, so items without a barcode may repeat. On
-    ''' a query error the function returns the Boolean default, False.
+    ''' into the form. An empty barcode is never checked, so items without a barcode may repeat. A
+    ''' query error goes to the caller.
     ''' </summary>
     Public Function check_hang() As Boolean
         If Me.tx_code.Text = "" Then
@@ -156,7 +157,7 @@ Public Class Tao_hang_moi
                 Return False
             End If
         Catch ex As Exception
-
+            Throw
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -421,7 +422,7 @@ Public Class Tao_hang_moi
     Private Sub bt_change_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_change.Click
 
         Try
-            If bolen_added_code = True And num_add_code <> 0 Then
+            If bolen_added_code = True And num_add_code <> 0 And tx_code.Text.Length > num_add_code Then
                 Me.tx_code.Text = tx_code.Text.Substring(num_add_code, tx_code.Text.Length - num_add_code)
             End If
             If MsgBox("Bạn chắc chắn muốn thay đổi?", MsgBoxStyle.YesNo, "Chú ý!") = MsgBoxResult.Yes Then
@@ -501,7 +502,7 @@ Public Class Tao_hang_moi
                 Return False
             End If
         Catch ex As Exception
-
+            Throw
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -596,7 +597,8 @@ Public Class Tao_hang_moi
     End Sub
     ''' <summary>
     ''' Deletes the hang row keyed by lbl_ms_hang. Until a row is clicked or a barcode matched, that
-    ''' label holds its designer text "ms". Errors are swallowed, and the function returns False.
+    ''' label holds its designer text "ms", and after an add or bt_nhap_lai it is empty. Errors are
+    ''' swallowed, and the function returns False.
     ''' </summary>
     Public Function remove_hang() As Boolean
         Me.sqlCnn = New SqlConnection(sqlconec)
@@ -639,6 +641,7 @@ Public Class Tao_hang_moi
         pb_logo.ImageLocation = ""
         tx_code_hang.Clear()
         tx_code.Clear()
+        lbl_ms_hang.Text = ""
         bt_add.Enabled = True
         Me.AcceptButton = bt_add
     End Sub
