@@ -245,8 +245,10 @@ Public Class Nhap_kho_nl
                     End Select
                 Next
             End If
-            lbl_row_bill.Text = grv_bill.RowCount - 2
-            lbl_ten_hang.Text = grv_bill.Rows(grv_bill.RowCount - 2).Cells(2).Value.ToString
+            If Not bolen_added Then
+                lbl_row_bill.Text = grv_bill.RowCount - 2
+            End If
+            lbl_ten_hang.Text = grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(2).Value.ToString
             tong_bill()
         Catch ex As Exception
 
@@ -271,6 +273,7 @@ Public Class Nhap_kho_nl
                     sothuc2 += 1
                     tong1 = sothuc2 * sothuc1
                     grv_bill.Rows(i).Cells(5).Value = sothuc2
+                    lbl_row_bill.Text = i
                     If tong1 > 999 Then
                         grv_bill.Rows(i).Cells(6).Value = Format(tong1, "#,#")
                     Else
@@ -305,6 +308,10 @@ Public Class Nhap_kho_nl
     End Sub
 
     Private Sub bt_them_sl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_them_sl.Click
+        If bolen_creat_bill Then
+            MessageBox.Show("Phiếu nhập kho đã tạo xong hãy hủy để làm lại!")
+            Exit Sub
+        End If
         If tx_sl_them.Text <> "" Then
             Try
                 sothuc1 = Format(grv_bill.Rows(lbl_row_bill.Text).Cells(4).Value.ToString, "")
@@ -322,6 +329,10 @@ Public Class Nhap_kho_nl
     End Sub
 
     Private Sub bt_giam_sl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_giam_sl.Click
+        If bolen_creat_bill Then
+            MessageBox.Show("Phiếu nhập kho đã tạo xong hãy hủy để làm lại!")
+            Exit Sub
+        End If
         If tx_sl_them.Text <> "" Then
             Try
                 sothuc1 = Format(grv_bill.Rows(lbl_row_bill.Text).Cells(4).Value.ToString, "")
@@ -710,12 +721,12 @@ Public Class Nhap_kho_nl
     Function Search_code_add() As Boolean
         ' The outcome goes to bolen_search_code and lbl_row_hang rather than the return value.
         bolen_search_code = False
-        If grv_hang.Rows.Count > 1 Then
+        If grv_hang.Rows.Count > 0 Then
             For i = 0 To grv_hang.Rows.Count - 1 Step 1
                 ' The match is exact on cell 6 and covers only the items currently listed, so a
                 ' code from another group or kind is not found. If several rows match, the last
                 ' one wins.
-                If grv_hang.Rows(i).Cells(6).Value.ToString = tx_code.Text Then
+                If Convert.ToString(grv_hang.Rows(i).Cells(6).Value) = tx_code.Text Then
                     bolen_search_code = True
                     lbl_row_hang.Text = i
                 End If
