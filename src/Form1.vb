@@ -27,9 +27,8 @@ Public Class Form1
         Dim currentDir As String = My.Application.Info.DirectoryPath
         Try
             If My.Computer.FileSystem.FileExists(currentDir & "\dravedex_update.exe") Then
-                Dim Processes() As Process = System.Diagnostics.Process.GetProcesses()
                 Try
-                    For Each oneprocess As Process In Process.GetProcessesByName("dravedex_update").ToArray
+                    For Each oneprocess As Process In Process.GetProcessesByName("dravedex_update")
                         oneprocess.Kill()
                         oneprocess.WaitForExit()
                     Next

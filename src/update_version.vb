@@ -7,10 +7,9 @@ Public Class update_version
     adress = My.Application.Info.DirectoryPath
     Try
       If FileIO.FileSystem.FileExists(adress & "\dravedex_update.exe") Then
-        Dim pes As Diagnostics.Process() = Diagnostics.Process.GetProcesses
         Dim rf() As Diagnostics.Process
         Try
-          rf = Process.GetProcessesByName("dravedex_update").ToArray()
+          rf = Process.GetProcessesByName("dravedex_update")
           For Each pe In rf
             pe.Kill()
             pe.WaitForExit()
