@@ -320,8 +320,8 @@ Public Class Creat_bill
     Private Sub bt_them_sl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_them_sl.Click
         If tx_sl_them.Text <> "" Then
             Try
-                sothuc1 = Format(CStr(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(4).Value.ToString), "")
-                sothuc2 = Format(CStr(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value.ToString), "")
+                sothuc1 = Format(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(4).Value.ToString, "")
+                sothuc2 = Format(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value.ToString, "")
                 sothuc3 = Format(tx_sl_them.Text, "")
                 tong1 = sothuc2 + sothuc3
                 tong2 = sothuc1 * tong1
@@ -337,8 +337,8 @@ Public Class Creat_bill
     Private Sub bt_giam_sl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_giam_sl.Click
         If tx_sl_them.Text <> "" Then
             Try
-                sothuc1 = Format(CStr(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(4).Value.ToString), "")
-                sothuc2 = Format(CStr(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value.ToString), "")
+                sothuc1 = Format(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(4).Value.ToString, "")
+                sothuc2 = Format(grv_bill.Rows(CInt(lbl_row_bill.Text)).Cells(5).Value.ToString, "")
                 sothuc3 = Format(tx_sl_them.Text, "")
                 tong1 = sothuc2 - sothuc3
                 tong2 = sothuc1 * tong1
