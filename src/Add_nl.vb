@@ -134,8 +134,6 @@ Public Class Add_nl
             Else
                 Return False
             End If
-        Catch ex As Exception
-            Throw
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -434,8 +432,6 @@ Public Class Add_nl
             Else
                 Return False
             End If
-        Catch ex As Exception
-            Throw
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()

@@ -156,8 +156,6 @@ Public Class Tao_hang_moi
             Else
                 Return False
             End If
-        Catch ex As Exception
-            Throw
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -501,8 +499,6 @@ Public Class Tao_hang_moi
             Else
                 Return False
             End If
-        Catch ex As Exception
-            Throw
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
