@@ -114,7 +114,7 @@ Public Class Nhap_kho_nl
                     grv_hang.Rows(i).Cells(4).Value = dt.Rows(i)("soluong")
                     grv_hang.Rows(i).Cells(5).Value = dt.Rows(i)("code_hang")
                     grv_hang.Rows(i).Cells(6).Value = dt.Rows(i)("code")
-                    grv_hang.Rows(i).Cells(7).Value = dt.Rows(i)("ct")
+                    grv_hang.Rows(i).Cells(7).Value = If(IsDBNull(dt.Rows(i)("ct")), 0, dt.Rows(i)("ct"))
                 Next
             End If
 
@@ -315,12 +315,12 @@ Public Class Nhap_kho_nl
         If tx_sl_them.Text <> "" Then
             Try
                 sothuc1 = Format(grv_bill.Rows(lbl_row_bill.Text).Cells(4).Value.ToString, "")
-                sothuc2 = Format(grv_bill.Rows(lbl_row_bill.Text).Cells(6).Value.ToString, "")
+                sothuc2 = Format(grv_bill.Rows(lbl_row_bill.Text).Cells(5).Value.ToString, "")
                 sothuc3 = Format(tx_sl_them.Text, "")
                 tong1 = sothuc2 + sothuc3
                 tong2 = sothuc1 * tong1
-                grv_bill.Rows(lbl_row_bill.Text).Cells(6).Value = tong1
-                grv_bill.Rows(lbl_row_bill.Text).Cells(7).Value = tong2
+                grv_bill.Rows(lbl_row_bill.Text).Cells(5).Value = tong1
+                grv_bill.Rows(lbl_row_bill.Text).Cells(6).Value = tong2
                 tong_bill()
             Catch ex As Exception
 
@@ -336,12 +336,12 @@ Public Class Nhap_kho_nl
         If tx_sl_them.Text <> "" Then
             Try
                 sothuc1 = Format(grv_bill.Rows(lbl_row_bill.Text).Cells(4).Value.ToString, "")
-                sothuc2 = Format(grv_bill.Rows(lbl_row_bill.Text).Cells(6).Value.ToString, "")
+                sothuc2 = Format(grv_bill.Rows(lbl_row_bill.Text).Cells(5).Value.ToString, "")
                 sothuc3 = Format(tx_sl_them.Text, "")
                 tong1 = sothuc2 - sothuc3
                 tong2 = sothuc1 * tong1
-                grv_bill.Rows(lbl_row_bill.Text).Cells(6).Value = tong1
-                grv_bill.Rows(lbl_row_bill.Text).Cells(7).Value = tong2
+                grv_bill.Rows(lbl_row_bill.Text).Cells(5).Value = tong1
+                grv_bill.Rows(lbl_row_bill.Text).Cells(6).Value = tong2
                 tong_bill()
             Catch ex As Exception
 
@@ -400,8 +400,8 @@ Public Class Nhap_kho_nl
     End Sub
     ''' <summary>
     ''' Writes the nhap header, then one nhap_detail row per item, then the stock changes, all on
-    ''' one connection. Each statement commits on its own, so a False return can follow writes that
-    ''' already took effect. Paths that end without Return, including a swallowed exception, yield
+    ''' one connection and in one transaction. Only a True return commits; closing the connection
+    ''' rolls back every other end. An exception is shown, and paths that end without Return yield
     ''' False.
     ''' </summary>
     Function creat_bill() As Boolean
@@ -434,6 +434,7 @@ Public Class Nhap_kho_nl
             sqlCmd.Parameters.AddWithValue("@ms_chuoi", Form1.tx_ms_chuoi.Text)
             sqlCmd.Parameters.AddWithValue("@nv", Form1.tx_name_login.Text)
             sqlCnn.Open()
+            sqlCmd.Transaction = sqlCnn.BeginTransaction()
             Dim lenh As Integer = sqlCmd.ExecuteNonQuery
             If lenh > 0 Then
 
@@ -449,6 +450,7 @@ Public Class Nhap_kho_nl
                 dt.Clear()
                 sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
                 sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", Form1.tx_ms_chuoi.Text)
+                sqlAdap.SelectCommand.Transaction = sqlCmd.Transaction
                 sqlAdap.Fill(dt)
                 If dt.Rows.Count > 0 Then
                     lbl_ms_bill.Text = dt.Rows(0)("ms").ToString
@@ -509,6 +511,7 @@ Public Class Nhap_kho_nl
                         Next
                         ' Success here reflects only the last stock update.
                         If lenh > 0 Then
+                            sqlCmd.Transaction.Commit()
                             Return True
                         Else
                             Return False
@@ -518,7 +521,7 @@ Public Class Nhap_kho_nl
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()

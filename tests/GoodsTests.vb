@@ -244,8 +244,13 @@ Public Class GoodsTests
                             ClickRow(form.grv_bill, 0)
                             form.tx_sl_them.Text = "24"
                             Press(form.bt_dat_sl)
+                            ' "+" 6 and "-" 2 make it 28.
+                            form.tx_sl_them.Text = "6"
+                            Press(form.bt_them_sl)
+                            form.tx_sl_them.Text = "2"
+                            Press(form.bt_giam_sl)
                             Press(form.bt_creat_bill)
-                            Assert.Equal(74.0, Scalar("select soluong from hang where name=@p0 and ms_company=@p1", "Bia Sài Gòn", Company(program)))
+                            Assert.Equal(78.0, Scalar("select soluong from hang where name=@p0 and ms_company=@p1", "Bia Sài Gòn", Company(program)))
                             Press(form.bt_remove_bill)
                         End Sub)
             Assert.Equal(50.0, Scalar("select soluong from hang where name=@p0 and ms_company=@p1", "Bia Sài Gòn", Company(program)))
