@@ -119,7 +119,7 @@ Public Class Add_ban
     End Function
     Private Sub Load_phong()
         sqlStr = "Select namep,kindp,kindtt from phong where ms_company=@ms_company"
-        sqlStr = sqlStr & " and ms_chuoi=@ms_chuoi"
+        sqlStr = sqlStr & " and ms_chuoi=@ms_chuoi order by ms"
 
         sqlCnn = New SqlConnection(sqlconec)
         sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)

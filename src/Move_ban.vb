@@ -105,7 +105,7 @@ Public Class Move_ban
 
     Private Sub Load_phong()
         sqlStr = "Select namep,kindp,kindtt from phong where ms_company=@ms_company"
-        sqlStr += " and ms_chuoi=@ms_chuoi"
+        sqlStr += " and ms_chuoi=@ms_chuoi order by ms"
         sqlCnn = New SqlConnection(sqlconec)
         sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
         sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)

@@ -525,7 +525,7 @@ Partial Public Class QL_ban_hang
             gr_kindphong.DataSource = dt_kind
 
             sqlStr = "Select namep,kindp,kindtt from phong where ms_company=@ms_company"
-            sqlStr = sqlStr & " and ms_chuoi=@ms_chuoi"
+            sqlStr = sqlStr & " and ms_chuoi=@ms_chuoi order by ms"
             sqlAdap = New SqlDataAdapter(sqlStr, sqlCnn)
             sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
             sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_chuoi", Form1.tx_ms_chuoi.Text)

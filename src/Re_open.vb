@@ -118,7 +118,7 @@ Public Class Re_open
     End Sub
     Private Sub Load_phong()
         sqlStr = "Select namep,kindp,kindtt from phong where ms_company=@ms_company"
-        sqlStr &= " and ms_chuoi=@ms_chuoi"
+        sqlStr &= " and ms_chuoi=@ms_chuoi order by ms"
         sqlCnn = New SqlClient.SqlConnection(sqlconec)
         sqlAdap = New SqlClient.SqlDataAdapter(sqlStr, sqlCnn)
         sqlAdap.SelectCommand.Parameters.AddWithValue("@ms_company", Form1.tx_ms_company.Text)
