@@ -3,8 +3,8 @@ Partial Public Class QL_ban_hang
 
     ''' <summary>
     ''' Fills grv_menu from dt_search_fast, filtered by group and display language, then shows the
-    ''' first item's picture. All exceptions are swallowed, so a failure leaves a cleared or partly
-    ''' filled grid with no message.
+    ''' first item's picture. An exception is shown in a message and leaves a cleared or partly
+    ''' filled grid.
     ''' </summary>
     Private Sub Load_menu_nhom_click_fast()
         Try
@@ -22,8 +22,8 @@ Partial Public Class QL_ban_hang
                             grv_menu.Rows.Add()
                             ' Format with an empty pattern turns the value into text and CDbl
                             ' reads it back as a number. Any value that cannot be read this way
-                            ' raises an exception, and the empty Catch then ends the fill, keeping
-                            ' only the rows added so far.
+                            ' raises an exception, and the Catch then shows it and ends the fill,
+                            ' keeping only the rows added so far.
                             sothuc1 = CDbl(Format(dt_search_fast.Rows(n)("gia"), ""))
                             sothuc2 = CDbl(Format(dt_search_fast.Rows(n)("giasi"), ""))
                             ' dem is the grid row index and moves apart from n, because skipped
@@ -176,12 +176,13 @@ Partial Public Class QL_ban_hang
                 Next
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
     ''' Fills grv_menu_kho from the same search table and with the same filters as the sales list,
     ''' using lbl_name_nhom_kho and lbl_ms_nhom_kho for the group. It sets no picture or selection
-    ''' labels and row heights are left unchanged. Errors are swallowed the same way.
+    ''' labels and row heights are left unchanged. Errors are shown the same way.
     ''' </summary>
     Private Sub Load_menu_nhom_kho_click_fast()
         Try
@@ -311,6 +312,7 @@ Partial Public Class QL_ban_hang
                 Next
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
