@@ -56,10 +56,10 @@ Public Class pr_phieu_chi
         load_ton()
     End Sub
     Private Sub bt_in_don_Click(sender As Object, e As EventArgs) Handles bt_in_don.Click
-        ' And does not short-circuit, so add_phieu always runs first. The sales screen only
-        ' reloads receipts and payments when the insert wrote a row and tx_xem_tc is not "0".
-        ' Printing goes ahead even if saving failed.
-        If add_phieu() = True And Form1.tx_xem_tc.Text <> "0" Then
+        ' add_phieu runs first. A voucher that was not saved is not printed, and the form stays
+        ' open. The sales screen only reloads receipts and payments when tx_xem_tc is not "0".
+        If add_phieu() = False Then Exit Sub
+        If Form1.tx_xem_tc.Text <> "0" Then
             QL_ban_hang.ti_load_thuchi.Start()
         End If
         ' Hide the buttons before capturing so they do not appear in the printed voucher image.
@@ -146,11 +146,15 @@ Public Class pr_phieu_chi
         Try
             sqlCnn.Open()
             sqlAdap.Fill(dt)
-            ' If no row is found or the query fails, ton keeps its earlier value.
+            ' If no row is found, ton keeps its earlier value.
             If dt.Rows.Count > 0 Then
                 ton = Format(dt.Rows(0)("ton").ToString(), "")
             End If
         Catch ex As Exception
+            ' Without the last balance a saved voucher would store a wrong one, so saving is off.
+            MessageBox.Show(ex.Message)
+            bt_in_don.Enabled = False
+            bt_save_close.Enabled = False
         Finally
             sqlCnn.Close()
             sqlAdap.Dispose()
@@ -167,8 +171,8 @@ Public Class pr_phieu_chi
         sqlCmd.Connection = sqlCnn
 
         Try
-            ' Empty or non-numeric text throws here and is swallowed below, so nothing is saved
-            ' and the result is False.
+            ' Empty or non-numeric text throws here and is shown below, so nothing is saved and
+            ' the result is False.
             Dim chi_gia As Double = Format(tx_tien.Text, "")
             Dim chi_thanhtien As Double = chi_gia
             ' The new balance is the last saved balance minus this payment. For example, 500000 -
@@ -215,7 +219,7 @@ Public Class pr_phieu_chi
                 result = False
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             sqlCnn.Close()
             sqlCmd.Dispose()

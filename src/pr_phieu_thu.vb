@@ -36,6 +36,7 @@ Public Class pr_phieu_thu
             sqlCnn.Open()
             Return sqlCmd.ExecuteNonQuery() > 0
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Return False
         Finally
             sqlCnn.Close()

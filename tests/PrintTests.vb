@@ -97,6 +97,9 @@ Public Class PrintTests
                             Dim voucher As pr_phieu_chi = Forms.pr_phieu_chi
                             voucher.tx_name.Text = "Điện lực"
                             voucher.tx_diengiai.Text = "Tiền điện tháng 12"
+                            ' With no amount nothing is saved, so nothing prints and the voucher stays open.
+                            Press(voucher.bt_in_don)
+                            Assert.True(voucher.Visible)
                             voucher.tx_tien.Text = "1500000"
                         End Sub)
             Thread.Sleep(1500)
