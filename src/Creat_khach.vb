@@ -528,9 +528,12 @@ Public Class Creat_khach
                     tx_diachi.Text = gr_khach.Rows(index).Cells(7).Value
                     tx_email.Text = gr_khach.Rows(index).Cells(8).Value
                     ' The vip column holds the ms of a vip row, so it is matched against
-                    ' ValueMember. load_cus_chon assigns the same column through Text instead.
+                    ' ValueMember.
                     cb_code_vip.SelectedValue = gr_khach.Rows(index).Cells(9).Value
+                    ' The room is picked without reloading its guests over the search results.
+                    alow_load_auto = False
                     cb_phong.SelectedValue = gr_khach.Rows(index).Cells(10).Value
+                    alow_load_auto = True
                     If String.IsNullOrEmpty(cb_phong.SelectedValue) Then
                         cb_phong.Enabled = False
                     Else
@@ -781,7 +784,10 @@ Public Class Creat_khach
                 tx_diachi.Text = gr_khach.Rows(index).Cells(7).Value
                 tx_email.Text = gr_khach.Rows(index).Cells(8).Value
                 cb_code_vip.SelectedValue = gr_khach.Rows(index).Cells(9).Value
+                ' As in bt_tim, a click on a search hit keeps the hits listed.
+                alow_load_auto = False
                 cb_phong.SelectedValue = gr_khach.Rows(index).Cells(10).Value
+                alow_load_auto = True
                 If String.IsNullOrEmpty(cb_phong.SelectedValue) Then
                     cb_phong.Enabled = False
                 Else

@@ -97,6 +97,12 @@ Public Class GuestTests
                             Assert.Equal({"Lê Văn Cường", "Phạm Thị Dung"}, form.gr_khach.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
                             ClickRow(form.gr_khach, 0)
                             Assert.Equal(CStr(Guest(first)("ms")), Forms.QL_ban_hang.lbl_ms_kh.Text)
+                            ' Found from another room, a guest stays listed, with the guest's room picked.
+                            form.cb_phong.SelectedValue = 0
+                            form.tx_search.Text = "Phạm Thị Dung"
+                            Press(form.bt_tim)
+                            Assert.Equal({"Phạm Thị Dung"}, form.gr_khach.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
+                            Assert.Equal("Phòng 02", form.cb_phong.Text)
                             form.Close()
                             ' The sales screen lists the room's guests; a double click reopens the guest.
                             Press(Forms.QL_ban_hang.bt_ban_02)
