@@ -18,6 +18,9 @@
 '   Mono's reads a third button for "i" and ends the program when the box has fewer.
 ' - An address (http or https) started through the shell goes to xdg-open, which hands it to the
 '   browser as Windows does; Mono's Process.Start throws "Cannot find the specified file" for it.
+' - A file dialog whose remembered folder is gone opens in an existing folder and takes a file's full
+'   path, as on Windows; Mono's falls back to the Desktop folder and, where that folder does not
+'   exist, refuses every path typed in with "... does not exist" (a picture, an Excel sheet).
 ' - A page is drawn in hundredths of an inch, as PrintPageEventArgs.PageBounds says; Mono's printer
 '   graphics take a unit as a point, so every page came out larger by 100/72.
 Namespace My
@@ -33,6 +36,7 @@ Friend Module MonoWinForms
     Private ReadOnly stored As Reflection.FieldInfo = GetType(DataGridViewCell).GetField("valuex", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
     Private ReadOnly gridOfRows As Reflection.PropertyInfo = GetType(DataGridViewRowCollection).GetProperty("DataGridView", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
     Private ReadOnly boxButtons As Reflection.FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", Reflection.BindingFlags.NonPublic).GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    Private ReadOnly dialogFolder As Reflection.FieldInfo = GetType(FileDialog).GetField("lastFolder", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
     Private ReadOnly selectedValueChanged As Reflection.MethodInfo = GetType(ListControl).GetMethod("OnSelectedValueChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
     Friend Sub Install()
@@ -51,6 +55,7 @@ Friend Module MonoWinForms
         patcher.Patch(HarmonyLib.AccessTools.Method(boxButtons.DeclaringType, "ProcessDialogChar"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DialogCharPrefix)))
         patcher.Patch(HarmonyLib.AccessTools.PropertySetter(GetType(ListControl), "SelectedValue"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(SelectedValuePrefix)))
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Process), "Start", Type.EmptyTypes), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(ProcessStartPrefix)))
+        patcher.Patch(HarmonyLib.AccessTools.Method(GetType(FileDialog), "ReadConfigValues"), postfix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(DialogFolderPostfix)))
         patcher.Patch(HarmonyLib.AccessTools.Method(GetType(Printing.PrintDocument), "OnPrintPage"), prefix:=New HarmonyLib.HarmonyMethod(GetType(MonoWinForms), NameOf(PrintPagePrefix)))
     End Sub
 
@@ -118,6 +123,13 @@ Friend Module MonoWinForms
             start.Arguments = """" & start.FileName & """"
             start.FileName = "xdg-open"
             start.UseShellExecute = False
+        End If
+    End Sub
+
+    ''' <summary>Where Mono falls back to a Desktop folder that does not exist, the dialog opens in the current folder, as it does with no remembered folder.</summary>
+    Friend Sub DialogFolderPostfix(__instance As FileDialog)
+        If CStr(dialogFolder.GetValue(__instance)) = "Desktop://" AndAlso Not IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)) Then
+            dialogFolder.SetValue(__instance, Environment.CurrentDirectory)
         End If
     End Sub
 

@@ -40,6 +40,9 @@ Public Class GoodsTests
         Using program As ProgramUnderTest = LoggedIn()
             Dim file As String = Picture()
             program.FileToChoose = file
+            ' The folder that the file dialog showed last is gone (Mono keeps it in ~/.mono/mwf_config).
+            Type.GetType("System.Windows.Forms.MWFConfig, System.Windows.Forms").GetMethod("SetValue", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).
+                Invoke(Nothing, {"FileDialog", "LastFolder", IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())})
             program.Run(Sub()
                             Forms.QL_ban_hang.mm_tao_hang_moi.PerformClick()
                             Dim form As Tao_hang_moi = Forms.Tao_hang_moi

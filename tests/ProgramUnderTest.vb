@@ -102,8 +102,10 @@ Friend NotInheritable Class ProgramUnderTest
     Public Function [Get](Of T)(func As Func(Of T)) As T
         If Thread.CurrentThread Is ui Then Return func()
         Dim result As IAsyncResult = marshal.BeginInvoke(func)
+        Dim deadline As DateTime = DateTime.Now.AddMinutes(2)
         While Not result.AsyncWaitHandle.WaitOne(100)
             If Not ui.IsAlive Then Throw New InvalidOperationException("the program has ended")
+            If DateTime.Now > deadline Then Throw New TimeoutException("the step has not ended")
         End While
         Return CType(marshal.EndInvoke(result), T)
     End Function
