@@ -76,16 +76,16 @@ Public Class PrintTests
                             Assert.Contains("PDF2", Forms.Set_print.cb_print1.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
                             Forms.Set_print.Close()
                         End Sub)
-            Dim named As Integer = CompletedJobs("PDF2")
-            Dim byDefault As Integer = CompletedJobs("PDF")
+            Dim named() As String = CompletedJobs("PDF2")
+            Dim byDefault() As String = CompletedJobs("PDF")
             Session(program)
             PrintedPdf(program, Sub() Press(Forms.QL_ban_hang.bt_tong_tien))
-            Assert.Equal(byDefault + 1, CompletedJobs("PDF"))
+            Dim printed As String = Assert.Single(CompletedJobs("PDF").Except(byDefault))
             SetPrint(program, 0, "PDF2")
             Assert.Equal("PDF2", Scalar("select print1 from set_print where ms_company=@p0", Company(program)))
             PrintedPdf(program, Sub() Press(Forms.QL_ban_hang.bt_xuat_phieu_in))
-            Assert.Equal(named + 1, CompletedJobs("PDF2"))
-            Assert.Equal(byDefault + 1, CompletedJobs("PDF"))
+            Assert.Single(CompletedJobs("PDF2").Except(named))
+            Assert.Equal({printed}, CompletedJobs("PDF").Except(byDefault))
         End Using
     End Sub
 

@@ -43,8 +43,8 @@ Friend Module Printer
         Return Run("pdftotext", "-layout """ & PrintedPdf(program, action) & """ -")
     End Function
 
-    ''' <summary>How many jobs a print queue has completed.</summary>
-    Friend Function CompletedJobs(queue As String) As Integer
-        Return Run("lpstat", "-W completed -o " & queue).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    ''' <summary>The names of the jobs that a print queue has completed, of those CUPS still keeps (500 by default).</summary>
+    Friend Function CompletedJobs(queue As String) As String()
+        Return Run("lpstat", "-W completed -o " & queue).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(line) line.Split(" "c)(0)).ToArray()
     End Function
 End Module

@@ -132,7 +132,8 @@ Friend NotInheritable Class ProgramUnderTest
                 marshal.BeginInvoke(New Action(AddressOf Application.ExitThread))
             Catch ex As InvalidOperationException
             End Try
-            ui.Join(TimeSpan.FromSeconds(20))
+            ' Mono's message loop keeps running when the request closes a message box that just opened.
+            If Not ui.Join(TimeSpan.FromSeconds(20)) Then ui.Abort()
         End If
     End Sub
 End Class

@@ -1,12 +1,11 @@
 ''' <summary>The sales screen: rooms, sessions, orders, hour charges and bills.</summary>
 Public Class SalesTests
-    Private Shared ReadOnly DayBands(,) As Integer = {{0, 0}, {12, 0}, {18, 0}, {22, 0}, {23, 59}}
     Private Shared ReadOnly DayPrices() As Double = {60000, 80000, 100000, 120000}
 
     ''' <summary>Logs in to a new karaoke with rooms, a room type and two menu items.</summary>
     Private Shared Function OpenShop() As ProgramUnderTest
         Dim program As ProgramUnderTest = LoggedIn()
-        DeclareRooms(program, DayBands, DayPrices)
+        DeclareRooms(program, DayBands(), DayPrices)
         AddItem(program, "Bia Sài Gòn", 20000, 100)
         AddItem(program, "Trái cây", 150000, 10)
         Return program
@@ -105,7 +104,7 @@ Public Class SalesTests
     <Fact>
     Public Sub WithOneMenuItemThemVaoBanAddsThatItem()
         Using program As ProgramUnderTest = LoggedIn()
-            DeclareRooms(program, DayBands, DayPrices)
+            DeclareRooms(program, DayBands(), DayPrices)
             AddItem(program, "Khăn lạnh", 5000, 50)
             program.Run(Sub()
                             Dim main As QL_ban_hang = Forms.QL_ban_hang

@@ -36,10 +36,19 @@ Friend Module Shop
         grid.GetType().GetMethod(If(twice, "OnMouseDoubleClick", "OnMouseClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {args})
     End Sub
 
+    ''' <summary>
+    ''' Time points of the day bands 12, 6, 4 and 2 hours long, the first begun two hours before
+    ''' this hour, so that a session of up to two hours is billed in that band whatever the time.
+    ''' </summary>
+    Friend Function DayBands() As Integer(,)
+        Dim first As Integer = (DateTime.Now.Hour + 22) Mod 24
+        Return {{first, 0}, {(first + 12) Mod 24, 0}, {(first + 18) Mod 24, 0}, {(first + 22) Mod 24, 0}, {(first + 23) Mod 24, 59}}
+    End Function
+
     ''' <summary>Logs in to a new karaoke whose 60 rooms are of one type at 60,000 an hour all day.</summary>
     Friend Function WithRooms() As ProgramUnderTest
         Dim program As ProgramUnderTest = LoggedIn()
-        DeclareRooms(program, {{0, 0}, {12, 0}, {18, 0}, {22, 0}, {23, 59}}, {60000, 60000, 60000, 60000})
+        DeclareRooms(program, DayBands(), {60000, 60000, 60000, 60000})
         Return program
     End Function
 
